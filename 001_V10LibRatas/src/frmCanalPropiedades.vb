@@ -201,10 +201,13 @@ Public Class frmCanalPropiedades
 
         End Set
     End Property
-    Public ReadOnly Property proGeneradorClase() As clsGeneradorFunciones
+    Public Property proGeneradorClase() As clsGeneradorFunciones
         Get
             Return _clsGeneradorFunciones
         End Get
+        Set(ByVal laValue As clsGeneradorFunciones)
+            _clsGeneradorFunciones = laValue
+        End Set
     End Property
 
 
