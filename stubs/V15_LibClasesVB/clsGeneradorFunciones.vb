@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Stand-in for the function generators of V15_LibClasesVB, which are not to be had. A generator
 ''' gives a channel's value at each time from its own parameters; subPropiedades edits them in a
-''' modal dialog, and the channel's INI section keeps them as Key=Value lines. Values are kept
+''' modal dialog (values outside a parameter's range are brought to it), and the channel's INI section keeps them as Key=Value lines. Values are kept
 ''' within 0 to 255, the byte the program sends; the defaults stay within 0 to 22, which the
 ''' amplitude channel sends scaled by 255/22.
 ''' </summary>
@@ -19,14 +19,14 @@ Public MustInherit Class clsGeneradorFunciones
     ''' <summary>
     ''' A parameter of the generator, with the range its dialog allows.
     ''' </summary>
-    Friend Class clsParametro
+    Private Class clsParametro
         Public strNombre As String
         Public sngValor As Single
         Public sngMinimo As Single
         Public sngMaximo As Single
     End Class
 
-    Friend ReadOnly _lstParametros As New List(Of clsParametro)
+    Private ReadOnly _lstParametros As New List(Of clsParametro)
     Private ReadOnly _enuTipo As enuTipo
     Private ReadOnly _strTipoTexto As String
     Private ReadOnly _clsImagenes As clsImagenes
@@ -83,8 +83,14 @@ Public MustInherit Class clsGeneradorFunciones
 
     Public Sub subPropiedades(ByVal clsError As clsError)
         Try
-            Using frmPropiedades As New frmGeneradorPropiedades(Me)
-                frmPropiedades.ShowDialog()
+            Using frmPropiedades As New frmAjustes("Generador " & _strTipoTexto, _lstParametros.Select(Function(clsParametro) clsParametro.strNombre).ToList(),
+                                                   _lstParametros.Select(Function(clsParametro) clsParametro.sngValor.ToString()).ToList(), False)
+                If frmPropiedades.ShowDialog() <> DialogResult.OK Then Return
+                For intI As Integer = 0 To _lstParametros.Count - 1
+                    With _lstParametros(intI)
+                        .sngValor = Math.Max(.sngMinimo, Math.Min(.sngMaximo, CSng(frmPropiedades.proValores(intI))))
+                    End With
+                Next
             End Using
         Catch excepcion As Exception
             clsError.subAnadeMensaje(excepcion)
