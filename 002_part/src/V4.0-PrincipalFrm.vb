@@ -337,10 +337,10 @@ Partial Public Class frmPrincipal
         Dim colTexto As Color
         ' Any other proFondo value leaves both colours at their default, Color.Empty.
         Select Case proFondo
-            Case enuFondo.Negro
+            Case enuFondo.gOscuro
                 colFondo = Color.Black
                 colTexto = Color.White
-            Case enuFondo.Blanco
+            Case enuFondo.gClaro
                 colFondo = Color.WhiteSmoke
                 colTexto = Color.Black
         End Select

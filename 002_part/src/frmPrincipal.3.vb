@@ -6,12 +6,6 @@ Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Error titles shown in frmError for the recordings list and the device test.
-    ''' </summary>
-    Const CONST_ERROR_1 As String = "frmPrin-Error al mostrar las grabaciones del motor"
-    Const CONST_ERROR_5 As String = "frmPrin-Error al realizar el test"
-
-    ''' <summary>
     ''' Switches the active capture device and matches the menus and toolbar to it: only the
     ''' selected device item shows the icon.
     ''' </summary>
@@ -164,7 +158,7 @@ Partial Public Class frmPrincipal
 
         Try
             Select Case enuOrigen
-                Case cntTemporalPropiedades.enuInterrupcion.CambioValor
+                Case cntTemporalPropiedades.enuInterrupcion.gUnidades
 
                     'Cambiamos el numero de unidades del nuevo control y limpia el buffer del grafico
                     _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Inferior, 0) = CntTemporalPropiedades1.proTiempoNumeroUnidadesValor
@@ -175,7 +169,7 @@ Partial Public Class frmPrincipal
 
                 ' This branch does the same as a value change: any format change also discards the
                 ' buffered chart data.
-                Case cntTemporalPropiedades.enuInterrupcion.Formato
+                Case cntTemporalPropiedades.enuInterrupcion.gEscala
                     'Modificamos el formato, borramos el buffer del grafico, los datos
 
                     _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Inferior, 0) = CntTemporalPropiedades1.proTiempoNumeroUnidadesValor
@@ -204,8 +198,8 @@ Partial Public Class frmPrincipal
 
             Select Case enuOrigen
 
-                ' Force handles only property changes; it has no Barra or Visibilidad case.
-                Case cntCanalSimple.enuInterrupcion.Propiedades
+                ' Force handles only format changes; it has no gDesplazamiento or gVisible case.
+                Case cntCanalSimple.enuInterrupcion.gFormato
                     'Modificamos el grosor, color y visibilidad
                     '   Modificamos el color de la etiqueta del eje
                     '   Modificamos el texto del eje
@@ -245,11 +239,11 @@ Partial Public Class frmPrincipal
         With cntControl
 
             Select Case enuOrigen
-                Case cntCanal.enuInterrupcion.Barra
+                Case cntCanal.enuInterrupcion.gDesplazamiento
                     'Modificamos el valor que sale del dato de la barra
                     .proBarraTexto = cntCanalFrecuencia.value
 
-                Case cntCanal.enuInterrupcion.Propiedades
+                Case cntCanal.enuInterrupcion.gFormato
                     'Modificamos el grosor, color y visibilidad
                     '   Modificamos el color de la etiqueta del eje
                     '   Modificamos el texto del eje
@@ -268,7 +262,7 @@ Partial Public Class frmPrincipal
                     rbCursorCanalFrecuencia.Text = .proCanalTexto
                     rbCursorCanalFrecuencia.ForeColor = .proColor
 
-                Case cntCanal.enuInterrupcion.Visibilidad
+                Case cntCanal.enuInterrupcion.gVisible
                     'Modificamos la visibilidad del eje y trazo frecuencia
                     _clsGrafico.proTrazoVisible(.proId) = .proVisible
                     _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proVisible
@@ -306,11 +300,11 @@ Partial Public Class frmPrincipal
         With cntControl
 
             Select Case enuOrigen
-                Case cntCanal.enuInterrupcion.Barra
+                Case cntCanal.enuInterrupcion.gDesplazamiento
                     'Modificamos el valor que sale del dato de la barra
                     .proBarraTexto = (cntCanalAmplitud.value * 22 / 255).ToString("0.00")
 
-                Case cntCanal.enuInterrupcion.Propiedades
+                Case cntCanal.enuInterrupcion.gFormato
                     'Modificamos el grosor, color y visibilidad
                     '   Modificamos el color de la etiqueta del eje
                     '   Modificamos el texto del eje
@@ -329,7 +323,7 @@ Partial Public Class frmPrincipal
                     rbCursorCanalAmplitud.Text = .proCanalTexto
                     rbCursorCanalAmplitud.ForeColor = .proColor
 
-                Case cntCanal.enuInterrupcion.Visibilidad
+                Case cntCanal.enuInterrupcion.gVisible
                     'Modificamos la visibilidad del eje y trazo amplitud
                     _clsGrafico.proTrazoVisible(.proId) = .proVisible
                     _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proVisible

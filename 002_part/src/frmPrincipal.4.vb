@@ -7,8 +7,6 @@ Imports V15_LibreriaDispositivos
 Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
-    Private Const CONST_ERROR_6 As String = "frmPrin-Error al grabar la configuración"
-
     Private Sub subVisualizaFinaliza()
 
         Dim clsError As New clsError
@@ -150,7 +148,7 @@ Partial Public Class frmPrincipal
 
         Dim valor As Single
         Dim intI As Short
-        Dim sngValores(3) As Single
+        Dim sngValores(2) As Single
 
         ' No sample is shown or recorded once an error is pending or acquisition is finishing.
         If clsError.proHayErrores Or _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.Finaliza Then

@@ -560,6 +560,16 @@ Partial Public Class frmPrincipal
         Call subGrabacionesManualAtras()
     End Sub
 
+    'Avanza y retrocede la grabación manual un paso grande
+    '-----------------------------------------------------------------------------------------------------------------------------------------
+    Private Sub mnuAdqNavDelanteX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdqNavDelanteX.Click
+        Call subGrabacionesManualDelanteX()
+    End Sub
+
+    Private Sub mnuAdqNavAtrasX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdqNavAtrasX.Click
+        Call subGrabacionesManualAtrasX()
+    End Sub
+
     'Para el muestreo
     '-----------------------------------------------------------------------------------------------------------------------------------------
     Private Sub mnuAdqPara_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdqPara.Click

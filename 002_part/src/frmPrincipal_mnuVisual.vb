@@ -150,8 +150,6 @@ Partial Public Class frmPrincipal
 
     End Sub
 
-    Private Const CONST_ERR_12 As String = "frmPrin-En la conversión Grabación-BD Access"
-
     Private Sub mnuHerMotorAccess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHerMotorAccess.Click
 
         ' Images come from _clsAdquisicion, not gclsImagenes, so the acquisition object must exist

@@ -26,6 +26,7 @@ Module modDeclaracionesPlataforma
     Public Const CONST_PLATAFORMA001 As String = "Ratas"
     Public Const CONST_PLATAFORMA002 As String = "Estímulo del Músculo de una Rata"
     Public Const CONST_PLATAFORMA003 As String = "Versión 4.0"
+    Public Const strVersion As String = "4.0"
     '-----------------------------------------------------------------------------------------
     'PLATAFORMA: Licencias
     '-----------------------------------------------------------------------------------------

@@ -1,10 +1,11 @@
 ''' <summary>
 ''' Stand-in for the chart of V15_LibClasesVB, which is not to be had (a renderer). It keeps what
-''' the program sets and draws it in its page's panel: background and frame, the time axis and its
-''' grid, each visible Y axis with its title and scale, the grid of the chosen Y axis and each
-''' visible trace through its buffered points. While the latest point lies past the time axis' last
-''' unit, the window moves on by whole screens. It also gives the cursor, the zoom by dragging, the
-''' listing of the buffered values, the drawing saved as an image, and printing.
+''' the program sets and draws it in its page's panel: background and frame, the time axis from its
+''' first to its last unit with a grid line at each, each visible Y axis with its title and scale,
+''' the grid of the chosen Y axis and each visible trace through its buffered points. While the
+''' latest point lies past the time axis' last unit, the window moves on by whole screens. It also
+''' gives the cursor, the zoom by dragging, the listing of the buffered values, the drawing saved as
+''' an image, and printing.
 ''' </summary>
 Public Class clsGrafico
 
@@ -491,8 +492,8 @@ Public Class clsGrafico
         If rctZona.Width < 10 OrElse rctZona.Height < 10 Then Return
         subVentanaTemporal(dblInicio, dblFin)
 
-        'Eje temporal y su grid
-        Dim intDivisiones As Integer = Math.Max(1, CInt(_clsEjeX.shtUnidadesNumero))
+        'Eje temporal y su grid, en cada unidad
+        Dim intDivisiones As Integer = Math.Max(1, CInt(Math.Round(dblFin - dblInicio)))
         Using penGrid As Pen = clsGraficoEje.penGrid(_clsEjeX.colGridUnidades, _clsEjeX.enuGridUnidades),
               penEntre As Pen = clsGraficoEje.penGrid(_clsEjeX.colGridEntreUnidades, _clsEjeX.enuGridEntreUnidades),
               brsEscala As New SolidBrush(_clsEjeX.colEscalaTexto)

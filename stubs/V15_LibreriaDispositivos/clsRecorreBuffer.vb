@@ -105,6 +105,23 @@ Public Class clsRecorreBuffer
         Next
     End Sub
 
+    ''' <summary>
+    ''' All the records of a recording, in order.
+    ''' </summary>
+    Friend Shared Function fntRegistros(ByVal strFichero As String) As List(Of clsAdquisicion.udtDatoBuffer)
+        Dim clsLector As New clsRecorreBuffer(strFichero)
+        Dim lstRegistros As New List(Of clsAdquisicion.udtDatoBuffer)
+        Dim udtRegistro As clsAdquisicion.udtDatoBuffer
+        Try
+            Do While clsLector.fntLee(udtRegistro)
+                lstRegistros.Add(udtRegistro)
+            Loop
+        Finally
+            clsLector.subCierra()
+        End Try
+        Return lstRegistros
+    End Function
+
     Friend Sub subCierra()
         _fsFichero.Dispose()
     End Sub
