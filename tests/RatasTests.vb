@@ -36,6 +36,14 @@ Public Class RatasTests
         Return CType(GetType(frmPrincipal).GetField(strCampo, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), T)
     End Function
 
+    ''' <summary>
+    ''' A click on a toolbar button, as the toolbar hands it to frmPrincipal (Mono's PerformClick
+    ''' does not raise the toolbar's ItemClicked).
+    ''' </summary>
+    Private Shared Sub subPulsaBarra(ByVal frm As frmPrincipal, ByVal cmdBoton As ToolStripItem)
+        GetType(frmPrincipal).GetMethod("tlbBarraHerramientas_ItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.tlbBarraHerramientas, New ToolStripItemClickedEventArgs(cmdBoton)})
+    End Sub
+
     Private Function fntAbrePrincipal() As frmPrincipal
         Dim clsError As New clsError
         Dim frm As New frmPrincipal(clsError)
@@ -98,9 +106,22 @@ Public Class RatasTests
         subEspera(1200)
         frm.mnuAdqPara.PerformClick()
         subEspera(300)
-        Assert.InRange(fntCampo(Of clsGrafico)(frm, "_clsGrafico").proTrazoMuestras(0), 60, 140)
+        Dim intMuestras As Integer = fntCampo(Of clsGrafico)(frm, "_clsGrafico").proTrazoMuestras(0)
+        Assert.InRange(intMuestras, 60, 140)
         Assert.Equal(5.0F.ToString("0.0") & " V", frm.lblFuerzaCartel.Text)
         Assert.Equal(22.0F.ToString("0.00") & " V", frm.lblAmplitudCartel.Text)
+
+        subPulsaBarra(frm, frm.cmdtbReferenciaFija)
+        subEspera(300)
+        Assert.Equal(5.0F.ToString("0.0"), frm.tsslDesplazamientoAmplitud.Text)
+        Assert.Equal(0.0F.ToString("0.0") & " V", frm.lblFuerzaCartel.Text)
+        subPulsaBarra(frm, frm.cmdtbReferenciaBorra)
+        Assert.Equal("0", frm.tsslDesplazamientoAmplitud.Text)
+
+        frm.mnuViValores.PerformClick()
+        Using frmListado As Form = Application.OpenForms.Cast(Of Form).Last()
+            Assert.Equal(intMuestras, frmListado.Controls.OfType(Of ListView).Single().Items.Count)
+        End Using
     End Sub
 
     <Fact>
@@ -125,6 +146,34 @@ Public Class RatasTests
         Assert.InRange(intPrimerMarco, 150, 260)
         Assert.Equal(1.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0))
         Assert.InRange(clsGrafico.proTrazoMuestras(2) - intPrimerMarco, intPrimerMarco - 110, intPrimerMarco - 90)
+        ' The toolbar's steps: 5 divisions forward and back, then 1 back.
+        subPulsaBarra(frm, frm.cmdtbNavDelanteX)
+        Assert.Equal(6.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0))
+        subPulsaBarra(frm, frm.cmdtbNavAtrasX)
+        subPulsaBarra(frm, frm.cmdtbNavAtras)
+        Assert.Equal(0.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0))
+    End Sub
+
+    <Fact>
+    Public Sub GrabacionSeReproduceEnContinuoAlRitmoGrabado()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim clsGrafico As clsGrafico = fntCampo(Of clsGrafico)(frm, "_clsGrafico")
+        Dim clsReproductor As clsDispositivoGrabacion = fntCampo(Of clsAdquisicion)(frm, "_clsAdquisicion").proDispositivoGrabacion
+        frm.mnuAdqGraba.PerformClick()
+        subEspera(1000)
+        frm.mnuAdqPara.PerformClick()
+        Dim intGrabadas As Integer = clsGrafico.proTrazoMuestras(0)
+
+        frm.mnuAdqDispositivoGrabacion.PerformClick()
+        clsReproductor.proFicheroDatos = Directory.GetFiles(Path.Combine(gstrDirectorioDatos, "GrabacionesBuffer"), "*.BUF").Single()
+        clsReproductor.proModoEjecucion = clsDispositivoGrabacion.enuModoEjecucion.Continuo
+        frm.mnuAdqInicia.PerformClick()
+        subEspera(500)
+        Assert.NotEqual(clsRecorreBuffer.enuEstadoLectura.gEOF, clsReproductor.proEstado)
+        subEspera(1500)
+        Assert.Equal(clsRecorreBuffer.enuEstadoLectura.gEOF, clsReproductor.proEstado)
+        ' The last record comes with gEOF and stops the playback without being drawn.
+        Assert.Equal(intGrabadas - 1, clsGrafico.proTrazoMuestras(0))
     End Sub
 
     <Fact>
@@ -145,6 +194,86 @@ Public Class RatasTests
         Assert.Equal(10, CInt(frmLeido.CntTemporalPropiedades1.proTiempoNumeroUnidadesValor))
         Assert.Equal("Frecuencia", frmLeido.cntCanalFrecuencia.proCanalTexto)
         Assert.Equal("Dispositivo Actual: Grabación", frmLeido.tsslDispositivoActual.ToolTipText)
+    End Sub
+
+    <Fact>
+    Public Sub SinGuardarConfiguracionNoSeEscribeYElAutoInicioArranca()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim subFinaliza As MethodInfo = GetType(frmPrincipal).GetMethod("subVisualizaFinaliza", BindingFlags.NonPublic Or BindingFlags.Instance)
+        frm.mnuArcAutoIniciado.PerformClick()
+        subFinaliza.Invoke(frm, Nothing)
+        frm.mnuArcGuardaConfiguracion.PerformClick()
+        frm.mnuViMoFondoClaro.PerformClick()
+        subFinaliza.Invoke(frm, Nothing)
+
+        Dim frmLeido As frmPrincipal = fntAbrePrincipal()
+        Assert.Equal(frmPrincipal.enuFondo.gOscuro, frmLeido.proFondo)
+        Assert.True(frmLeido.proAutoIniciado)
+        subEspera(2500)
+        Assert.Equal(clsAdquisicion.enuEstado.Visualizando, fntCampo(Of clsAdquisicion)(frmLeido, "_clsAdquisicion").proEstado)
+    End Sub
+
+    <Fact>
+    Public Sub CursoresZoomGridYFondoActuanSobreElGrafico()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim clsGrafico As clsGrafico = fntCampo(Of clsGrafico)(frm, "_clsGrafico")
+        frm.mnuViCursores.PerformClick()
+        Assert.True(clsGrafico.proCursorActivo)
+        frm.mnuViZoomAutomatico.PerformClick()
+        Assert.True(clsGrafico.proZoomActivo)
+        Assert.False(clsGrafico.proCursorActivo)
+        Assert.False(frm.gbGrupoCursor.Visible)
+        frm.rbZoomCanalFrecuencia.Checked = True
+        Assert.True(clsGrafico.proEjeZoomFijaId(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        Assert.Equal(Color.Blue.ToArgb(), clsGrafico.proZoomColorMarco.ToArgb())
+
+        frm.rbGridCanalAmplitud.Checked = True
+        Assert.True(clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.gEjeY, 2))
+        Assert.False(clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.gEjeY, 0))
+
+        frm.mnuViMoFondoClaro.PerformClick()
+        Assert.Equal(Color.WhiteSmoke.ToArgb(), clsGrafico.proFondoColor.ToArgb())
+        frm.mnuViMoFondoOscuro.PerformClick()
+        Assert.Equal(Color.Black.ToArgb(), clsGrafico.proFondoColor.ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub ZoomManualYRestauracionDeMaximosYMinimos()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim clsGrafico As clsGrafico = fntCampo(Of clsGrafico)(frm, "_clsGrafico")
+        subResponde(Of frmZoomManual)(Sub(frmZoom)
+                                          frmZoom.cntFrecuenciaMinimo.proCajaTexto = "10"
+                                          frmZoom.cntFrecuenciaMaximo.proCajaTexto = "100"
+                                      End Sub, DialogResult.OK)
+        frm.mnuViZoomManual.PerformClick()
+        Assert.Equal(10.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        Assert.Equal(100.0F, clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        frm.mnuViRestauraMaximosMinimos.PerformClick()
+        Assert.Equal(0.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        Assert.Equal(200.0F, clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.gEjeY, 1))
+    End Sub
+
+    <Fact>
+    Public Sub ControlesDeCanalYDeTiempoActuanSobreElGrafico()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim clsGrafico As clsGrafico = fntCampo(Of clsGrafico)(frm, "_clsGrafico")
+        Assert.Equal(5, CInt(clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0)))
+        frm.CntTemporalPropiedades1.cboTiempoUnidades.SelectedIndex = 5
+        Assert.Equal(15, CInt(clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0)))
+        frm.cntCanalFrecuencia.proVisible = False
+        Assert.False(clsGrafico.proTrazoVisible(1))
+        Assert.False(clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        frm.cntCanalAmplitud.proGrosorLinea = 3
+        Assert.Equal(3, CInt(clsGrafico.proTrazoGrosor(2)))
+    End Sub
+
+    <Fact>
+    Public Sub AcercaDeMuestraLaVersion()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim strVersion As String = Nothing
+        subResponde(Of frmAcercaDe)(Sub(frmAcerca) strVersion = frmAcerca.Plataforma003.Text, DialogResult.OK)
+        frm.mnuAydAcercaDe.PerformClick()
+        Assert.Equal("Versión 4.0", strVersion)
     End Sub
 
     <Fact>

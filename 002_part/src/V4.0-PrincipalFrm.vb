@@ -168,6 +168,7 @@ Partial Public Class frmPrincipal
             ' Reading the file may change the background through subVisualizaFijaFondo, so the
             ' panel colours below are taken from the graph afterwards.
             subVisualizaLeeArchivoConfiguracion()
+            _clsGrafico.proEjeUnidadesNumero(enuGrupoEjes.X, 0) = CntTemporalPropiedades1.proTiempoNumeroUnidadesValor
             subVisualizaCanalFuerzaPropiedades(cntCanalFuerza, 0)
             subVisualizaCanalFrecuenciaPropiedades(cntCanalFrecuencia, 2)
             subVisualizaCanalAmplitudPropiedades(cntCanalAmplitud, 2)

@@ -396,14 +396,17 @@ Public Class clsGrafico
                                      Using g As Graphics = Graphics.FromImage(bmpImagen)
                                          subDibuja(g, New Rectangle(Point.Empty, bmpImagen.Size), False)
                                      End Using
-                                     Select Case IO.Path.GetExtension(strFichero).ToLowerInvariant()
-                                         Case ".bmp"
-                                             bmpImagen.Save(strFichero, Imaging.ImageFormat.Bmp)
-                                         Case ".jpg", ".jpeg"
-                                             bmpImagen.Save(strFichero, Imaging.ImageFormat.Jpeg)
-                                         Case Else
-                                             bmpImagen.Save(strFichero, Imaging.ImageFormat.Png)
-                                     End Select
+                                     ' Through a managed stream, which takes the program's "\" paths under Mono.
+                                     Using fsImagen As New IO.FileStream(strFichero, IO.FileMode.Create)
+                                         Select Case IO.Path.GetExtension(strFichero).ToLowerInvariant()
+                                             Case ".bmp"
+                                                 bmpImagen.Save(fsImagen, Imaging.ImageFormat.Bmp)
+                                             Case ".jpg", ".jpeg"
+                                                 bmpImagen.Save(fsImagen, Imaging.ImageFormat.Jpeg)
+                                             Case Else
+                                                 bmpImagen.Save(fsImagen, Imaging.ImageFormat.Png)
+                                         End Select
+                                     End Using
                                  End Using
                              End Sub)
     End Sub

@@ -56,8 +56,13 @@ Public Class clsDispositivoUSBDRV
         _bytRecepcionDatos(1) = CByte(intLectura Mod 16)
     End Sub
 
+    ''' <summary>
+    ''' Stops the samples and ends the recording, so that a sample still being handled is not
+    ''' written after it.
+    ''' </summary>
     Public Overrides Sub subInstPara(ByVal clsError As clsError)
         MyBase.subInstPara(clsError)
+        proInstGrabacionActiva = False
         If _clsGrabacion IsNot Nothing Then _clsGrabacion.subCierra()
         _clsGrabacion = Nothing
     End Sub
