@@ -27,11 +27,13 @@ Public Class DispositivosTests
     End Sub
 
     ''' <summary>
-    ''' Records samples through the USB stand-in as frmPrincipal does: each carries the reading of
-    ''' the amplitude byte sent, and a value that changes with every sample.
+    ''' Records samples through the USB stand-in as frmPrincipal does, into lstGrabados: each carries
+    ''' the reading of the amplitude byte sent, and a value that changes with every sample. Gives the
+    ''' playback device with the recording, in a mode.
     ''' </summary>
-    Private Function fntGraba(ByVal clsAdquisicion As clsAdquisicion, ByVal strFichero As String, ByVal intMuestras As Integer) As List(Of Single())
-        Dim lstGrabados As New List(Of Single())
+    Private Function fntGraba(ByVal intMuestras As Integer, ByVal enuModo As clsDispositivoGrabacion.enuModoEjecucion, ByVal lstGrabados As List(Of Single())) As clsDispositivoGrabacion
+        Dim clsAdquisicion As clsAdquisicion = fntAdquisicion()
+        Dim strFichero As String = IO.Path.Combine(_strDatos, "GrabacionesBuffer", "prueba.BUF")
         Dim clsUSB As clsDispositivoUSBDRV = clsAdquisicion.proDispositivoUSBDRV
         AddHandler clsUSB.evtInstProximoDato,
             Sub(sender, e, clsError, udtBuffer)
@@ -51,18 +53,16 @@ Public Class DispositivosTests
         clsUSB.subInstInicia(_clsError)
         subEspera(Function() lstGrabados.Count >= intMuestras)
         clsUSB.subInstPara(_clsError)
-        Return lstGrabados
+        clsAdquisicion.proDispositivoGrabacion.proFicheroDatos = strFichero
+        clsAdquisicion.proDispositivoGrabacion.proModoEjecucion = enuModo
+        Return clsAdquisicion.proDispositivoGrabacion
     End Function
 
     <Fact>
     Public Sub GrabacionDelUSBSeReproduceConLosMismosValoresYTerminaEnEOF()
-        Dim clsAdquisicion As clsAdquisicion = fntAdquisicion()
-        Dim strFichero As String = IO.Path.Combine(_strDatos, "GrabacionesBuffer", "prueba.BUF")
-        Dim lstGrabados As List(Of Single()) = fntGraba(clsAdquisicion, strFichero, 40)
+        Dim lstGrabados As New List(Of Single())
         Dim lstLeidos As New List(Of Single())
-        Dim clsReproductor As clsDispositivoGrabacion = clsAdquisicion.proDispositivoGrabacion
-        clsReproductor.proFicheroDatos = strFichero
-        clsReproductor.proModoEjecucion = clsDispositivoGrabacion.enuModoEjecucion.gManual
+        Dim clsReproductor As clsDispositivoGrabacion = fntGraba(40, clsDispositivoGrabacion.enuModoEjecucion.gManual, lstGrabados)
         clsReproductor.subInstInicia(_clsError)
         Do
             clsReproductor.subInstProximoDato(_clsError)
@@ -77,11 +77,7 @@ Public Class DispositivosTests
 
     <Fact>
     Public Sub ReproduccionSeSituaEnLaPrimeraMuestraDesdeElInstante()
-        Dim clsAdquisicion As clsAdquisicion = fntAdquisicion()
-        Dim strFichero As String = IO.Path.Combine(_strDatos, "GrabacionesBuffer", "prueba.BUF")
-        fntGraba(clsAdquisicion, strFichero, 40)
-        Dim clsReproductor As clsDispositivoGrabacion = clsAdquisicion.proDispositivoGrabacion
-        clsReproductor.proFicheroDatos = strFichero
+        Dim clsReproductor As clsDispositivoGrabacion = fntGraba(40, clsDispositivoGrabacion.enuModoEjecucion.gManual, New List(Of Single()))
         clsReproductor.subInstInicia(_clsError)
         clsReproductor.enuInstFijaMuestraInicial(0.052F, _clsError)
         clsReproductor.subInstProximoDato(_clsError)
@@ -92,14 +88,10 @@ Public Class DispositivosTests
 
     <Fact>
     Public Sub ReproduccionContinuaLlegaAlRitmoGrabadoHastaEOF()
-        Dim clsAdquisicion As clsAdquisicion = fntAdquisicion()
-        Dim strFichero As String = IO.Path.Combine(_strDatos, "GrabacionesBuffer", "prueba.BUF")
-        Dim lstGrabados As List(Of Single()) = fntGraba(clsAdquisicion, strFichero, 30)
+        Dim lstGrabados As New List(Of Single())
         Dim lstLeidos As New List(Of Single())
-        Dim clsReproductor As clsDispositivoGrabacion = clsAdquisicion.proDispositivoGrabacion
+        Dim clsReproductor As clsDispositivoGrabacion = fntGraba(30, clsDispositivoGrabacion.enuModoEjecucion.Continuo, lstGrabados)
         AddHandler clsReproductor.evtInstProximoDato, Sub(sender, e, clsError, udtBuffer) lstLeidos.Add(udtBuffer.sngValores)
-        clsReproductor.proFicheroDatos = strFichero
-        clsReproductor.proModoEjecucion = clsDispositivoGrabacion.enuModoEjecucion.Continuo
         clsReproductor.proInstMiliSegundoInicial = timeGetTime()
         clsReproductor.subInstInicia(_clsError)
         subEspera(Function() clsReproductor.proEstado = clsRecorreBuffer.enuEstadoLectura.gEOF)

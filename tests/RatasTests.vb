@@ -44,6 +44,21 @@ Public Class RatasTests
         GetType(frmPrincipal).GetMethod("tlbBarraHerramientas_ItemClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {frm.tlbBarraHerramientas, New ToolStripItemClickedEventArgs(cmdBoton)})
     End Sub
 
+    ''' <summary>
+    ''' Records from the menus for intMilisegundos, then chooses the recording device with that
+    ''' recording, in a mode, as its dialogs would.
+    ''' </summary>
+    Private Shared Function fntGrabaYElige(ByVal frm As frmPrincipal, ByVal intMilisegundos As Integer, ByVal enuModo As clsDispositivoGrabacion.enuModoEjecucion) As clsDispositivoGrabacion
+        Dim clsReproductor As clsDispositivoGrabacion = fntCampo(Of clsAdquisicion)(frm, "_clsAdquisicion").proDispositivoGrabacion
+        frm.mnuAdqGraba.PerformClick()
+        subEspera(intMilisegundos)
+        frm.mnuAdqPara.PerformClick()
+        frm.mnuAdqDispositivoGrabacion.PerformClick()
+        clsReproductor.proFicheroDatos = Directory.GetFiles(Path.Combine(gstrDirectorioDatos, "GrabacionesBuffer"), "*.BUF").Single()
+        clsReproductor.proModoEjecucion = enuModo
+        Return clsReproductor
+    End Function
+
     Private Function fntAbrePrincipal() As frmPrincipal
         Dim clsError As New clsError
         Dim frm As New frmPrincipal(clsError)
@@ -128,16 +143,7 @@ Public Class RatasTests
     Public Sub GrabacionSeReproduceEnModoManualYUnPasoAvanzaElMarco()
         Dim frm As frmPrincipal = fntPrincipal()
         Dim clsGrafico As clsGrafico = fntCampo(Of clsGrafico)(frm, "_clsGrafico")
-        Dim clsReproductor As clsDispositivoGrabacion = fntCampo(Of clsAdquisicion)(frm, "_clsAdquisicion").proDispositivoGrabacion
-        frm.cntCanalAmplitud.value = 128
-        frm.mnuAdqGraba.PerformClick()
-        subEspera(2500)
-        frm.mnuAdqPara.PerformClick()
-        Dim strGrabacion As String = Directory.GetFiles(Path.Combine(gstrDirectorioDatos, "GrabacionesBuffer"), "*.BUF").Single()
-
-        frm.mnuAdqDispositivoGrabacion.PerformClick()
-        clsReproductor.proFicheroDatos = strGrabacion
-        clsReproductor.proModoEjecucion = clsDispositivoGrabacion.enuModoEjecucion.gManual
+        fntGrabaYElige(frm, 2500, clsDispositivoGrabacion.enuModoEjecucion.gManual)
         frm.mnuAdqInicia.PerformClick()
         Dim intPrimerMarco As Integer = clsGrafico.proTrazoMuestras(2)
         frm.mnuAdqNavDelante.PerformClick()
@@ -158,15 +164,8 @@ Public Class RatasTests
     Public Sub GrabacionSeReproduceEnContinuoAlRitmoGrabado()
         Dim frm As frmPrincipal = fntPrincipal()
         Dim clsGrafico As clsGrafico = fntCampo(Of clsGrafico)(frm, "_clsGrafico")
-        Dim clsReproductor As clsDispositivoGrabacion = fntCampo(Of clsAdquisicion)(frm, "_clsAdquisicion").proDispositivoGrabacion
-        frm.mnuAdqGraba.PerformClick()
-        subEspera(1000)
-        frm.mnuAdqPara.PerformClick()
+        Dim clsReproductor As clsDispositivoGrabacion = fntGrabaYElige(frm, 1000, clsDispositivoGrabacion.enuModoEjecucion.Continuo)
         Dim intGrabadas As Integer = clsGrafico.proTrazoMuestras(0)
-
-        frm.mnuAdqDispositivoGrabacion.PerformClick()
-        clsReproductor.proFicheroDatos = Directory.GetFiles(Path.Combine(gstrDirectorioDatos, "GrabacionesBuffer"), "*.BUF").Single()
-        clsReproductor.proModoEjecucion = clsDispositivoGrabacion.enuModoEjecucion.Continuo
         frm.mnuAdqInicia.PerformClick()
         subEspera(500)
         Assert.NotEqual(clsRecorreBuffer.enuEstadoLectura.gEOF, clsReproductor.proEstado)

@@ -14,7 +14,7 @@ Friend Class frmAjustes
         Dim cmdCancelar As New Button With {.Text = "Cancelar", .DialogResult = DialogResult.Cancel}
         Text = strTitulo
         FormBorderStyle = FormBorderStyle.FixedDialog
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         ClientSize = New Size(360, 40 + 30 * strNombres.Count)
         For intI As Integer = 0 To strNombres.Count - 1
             Dim txtCaja As New TextBox With {.Text = strValores(intI), .ReadOnly = blnSoloLectura, .Width = 200}

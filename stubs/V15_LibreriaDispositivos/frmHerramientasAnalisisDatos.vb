@@ -14,7 +14,7 @@ Public Class frmHerramientasAnalisisDatos
         _strDirectorioBuffer = strDirectorioBuffer
         Text = "Análisis Fichero Datos"
         Size = New Size(720, 400)
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         Controls.Add(txtResultados)
         Controls.Add(lstGrabaciones)
         If IO.Directory.Exists(strDirectorioBuffer) Then
