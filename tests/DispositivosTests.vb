@@ -18,8 +18,8 @@ Public Class DispositivosTests
         Return clsAdquisicion
     End Function
 
-    Private Shared Sub subEspera(ByVal fntFin As Func(Of Boolean))
-        Dim dtmLimite As Date = Date.Now.AddSeconds(10)
+    Private Shared Sub subEspera(ByVal fntFin As Func(Of Boolean), Optional ByVal intMilisegundos As Integer = 10000)
+        Dim dtmLimite As Date = Date.Now.AddMilliseconds(intMilisegundos)
         Do Until fntFin() OrElse Date.Now > dtmLimite
             Application.DoEvents()
             Threading.Thread.Sleep(5)
@@ -100,6 +100,29 @@ Public Class DispositivosTests
 
         Assert.Equal(lstGrabados, lstLeidos)
         Assert.True(intTranscurrido >= 145, "29 records 5 ms apart take 145 ms: " & intTranscurrido)
+    End Sub
+
+    <Fact>
+    Public Sub MuestraEnCursoAlPararNoSeGraba()
+        ' frmPrincipal lets other messages through while it handles a sample, a stop among them,
+        ' and records the sample afterwards.
+        Dim clsUSB As clsDispositivoUSBDRV = fntAdquisicion().proDispositivoUSBDRV
+        Dim strFichero As String = IO.Path.Combine(_strDatos, "GrabacionesBuffer", "parada.BUF")
+        Dim intMuestras As Integer
+        AddHandler clsUSB.evtInstProximoDato,
+            Sub(sender, e, clsError, udtBuffer)
+                intMuestras += 1
+                If intMuestras = 3 Then clsUSB.subInstPara(clsError)
+                If clsUSB.proInstGrabacionActiva Then clsUSB.subInstGrabacionDato(clsUSB.proDatoBuffer)
+            End Sub
+        clsUSB.proInstGrabacionFichero = strFichero
+        clsUSB.proInstGrabacionActiva = True
+        clsUSB.proInstMiliSegundoInicial = timeGetTime()
+        clsUSB.subInstInicia(_clsError)
+        subEspera(Function() intMuestras >= 3)
+        subEspera(Function() False, 200)
+        ' The header and the two samples before the stop, 16 bytes each.
+        Assert.Equal(12 + 2 * 16, New IO.FileInfo(strFichero).Length)
     End Sub
 
     <Fact>

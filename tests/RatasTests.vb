@@ -152,8 +152,8 @@ Public Class RatasTests
         Assert.InRange(intPrimerMarco, 150, 260)
         Assert.Equal(1.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0))
         Assert.InRange(clsGrafico.proTrazoMuestras(2) - intPrimerMarco, intPrimerMarco - 110, intPrimerMarco - 90)
-        ' The toolbar's steps: 5 divisions forward and back, then 1 back.
-        subPulsaBarra(frm, frm.cmdtbNavDelanteX)
+        ' 5 divisions forward from the menu, back from the toolbar, then 1 back.
+        frm.mnuAdqNavDelanteX.PerformClick()
         Assert.Equal(6.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0))
         subPulsaBarra(frm, frm.cmdtbNavAtrasX)
         subPulsaBarra(frm, frm.cmdtbNavAtras)
