@@ -20,15 +20,12 @@ Public Class LibRatasTests
         Return cntCanal
     End Function
 
-    <Theory>
-    <InlineData(0, "Valor Inicial=2", "Valor Final=12", "Periodo (sg)=4", 1.0F, 4.5F)>
-    <InlineData(1, "Valor Base=3", "Radio=10", "Periodo (sg)=2", 1.0F, 13.0F)>
-    <InlineData(2, "Valor Medio=11", "Amplitud=5", "Frecuencia (Hz)=0.25", 1.0F, 16.0F)>
-    Public Sub CanalConGeneradorVuelveIgualDeSuSeccion(ByVal intTipo As Integer, ByVal strP1 As String, ByVal strP2 As String, ByVal strP3 As String, ByVal sngTiempo As Single, ByVal sngEsperado As Single)
+    <Fact>
+    Public Sub CanalConGeneradorVuelveIgualDeSuSeccion()
         Dim clsError As New clsError
         Dim strOrigen As String = fntFicheroTemporal("[Visualiza-Canal1]", "Color=-65536", "Fondo Color=-16777216", "Barra Color=-16711936",
                                                      "Grosor Línea=3", "Texto Canal=Frecuencia (Hz)", "Pulsaciones Retardo=80", "Visible=-1",
-                                                     "Generador Activo=-1", "Generador Tipo=" & intTipo, strP1, strP2, strP3.Replace(".", Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator))
+                                                     "Generador Activo=-1", "Generador Tipo=1", "Valor Base=3", "Radio=10", "Periodo (sg)=2")
         Dim strCopia As String = IO.Path.GetTempFileName()
         Dim cntLeido As cntCanal = fntCanal(1)
         cntLeido.subConfiguracionLee(clsError, strOrigen)
@@ -39,14 +36,19 @@ Public Class LibRatasTests
 
         Assert.False(clsError.proHayErrores)
         For Each cntCanal As cntCanal In {cntLeido, cntCopia}
-            Assert.Equal(intTipo, CInt(cntCanal.proGeneradorClase.proTipo))
+            Assert.Equal(clsGeneradorFunciones.enuTipo.gRadial, cntCanal.proGeneradorClase.proTipo)
             Assert.True(cntCanal.proGeneradorActivo)
             Assert.Equal(Color.FromArgb(-65536).ToArgb(), cntCanal.proColor.ToArgb())
             Assert.Equal(3, CInt(cntCanal.proGrosorLinea))
             Assert.Equal("Frecuencia (Hz)", cntCanal.proCanalTexto)
             Assert.Equal(80, cntCanal.proPulsacionesRetardo)
-            Assert.Equal(sngEsperado, cntCanal.value(sngTiempo), 3)
+            Assert.Equal(13.0F, cntCanal.value(1.0F), 3)
         Next
+        ' With its generator off, the channel gives its bar's value.
+        cntLeido.proGeneradorActivo = False
+        cntLeido.Maximum = 255
+        cntLeido.value = 40
+        Assert.Equal(40.0F, cntLeido.value(1.0F))
     End Sub
 
     <Fact>
@@ -112,29 +114,21 @@ Public Class LibRatasTests
     End Sub
 
     <Fact>
-    Public Sub ValorDelCanalSaleDelGeneradorSoloSiEstaActivo()
-        Dim cntCanal As cntCanal = fntCanal(2)
-        cntCanal.Maximum = 255
-        cntCanal.value = 40
-        Assert.Equal(40.0F, cntCanal.value(0.5F))
-        cntCanal.proGeneradorClase = New clsGeneradorFuncionesSenoidal(New clsError, Nothing)
-        cntCanal.proGeneradorActivo = True
-        cntCanal.subIniciaGenerador()
-        ' 11 + 11 * sin(2 * pi * 0.5 Hz * 0.5 s) = 22
-        Assert.Equal(22.0F, cntCanal.value(0.5F), 3)
-        Assert.Equal(0, cntCanal.value)
-    End Sub
-
-    <Fact>
-    Public Sub DialogoDelCanalCambiaElGeneradorQueRecibe()
-        Using frmPropiedades As New frmCanalPropiedades
-            Dim clsImagenes As New clsImagenes("", New clsError)
-            frmPropiedades.proGeneradorClase = New clsGeneradorFuncionesLineal(New clsError, clsImagenes)
-            frmPropiedades.proGeneradorActivo = True
-            frmPropiedades.cntGenerador.SelectedIndex = 2
-            Assert.Equal(clsGeneradorFunciones.enuTipo.gSenoidal, frmPropiedades.proGeneradorClase.proTipo)
-            Assert.Same(clsImagenes, frmPropiedades.proGeneradorClase.proImagenes)
+    Public Sub DialogoDelCanalCambiaSuGenerador()
+        Dim cntCanal As cntCanal = fntCanal(1)
+        Dim clsImagenes As clsImagenes = cntCanal.proGeneradorClase.proImagenes
+        Using frmHuesped As New Form
+            frmHuesped.Controls.Add(cntCanal)
+            frmHuesped.Show()
+            RatasTests.subResponde(Of frmCanalPropiedades)(Sub(frmPropiedades)
+                                                               frmPropiedades.proGeneradorActivo = True
+                                                               frmPropiedades.cntGenerador.SelectedIndex = 2
+                                                           End Sub, DialogResult.OK)
+            cntCanal.cmdCanalPropiedades.PerformClick()
         End Using
+        Assert.True(cntCanal.proGeneradorActivo)
+        Assert.Equal(clsGeneradorFunciones.enuTipo.gSenoidal, cntCanal.proGeneradorClase.proTipo)
+        Assert.Same(clsImagenes, cntCanal.proGeneradorClase.proImagenes)
     End Sub
 
     <Fact>

@@ -32,8 +32,8 @@ Public Class RatasTests
         Next
     End Sub
 
-    Private Shared Function fntCampo(Of T)(ByVal frm As frmPrincipal, ByVal strCampo As String) As T
-        Return CType(GetType(frmPrincipal).GetField(strCampo, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), T)
+    Private Shared Function fntCampo(Of T)(ByVal objObjeto As Object, ByVal strCampo As String) As T
+        Return CType(objObjeto.GetType().GetField(strCampo, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objObjeto), T)
     End Function
 
     ''' <summary>
@@ -45,17 +45,19 @@ Public Class RatasTests
     End Sub
 
     ''' <summary>
-    ''' Records from the menus for intMilisegundos, then chooses the recording device with that
-    ''' recording, in a mode, as its dialogs would.
+    ''' Records from the menus for intMilisegundos, then chooses the recording device and, from
+    ''' Adquisición › Grabaciones, that recording.
     ''' </summary>
-    Private Shared Function fntGrabaYElige(ByVal frm As frmPrincipal, ByVal intMilisegundos As Integer, ByVal enuModo As clsDispositivoGrabacion.enuModoEjecucion) As clsDispositivoGrabacion
+    Private Shared Function fntGrabaYElige(ByVal frm As frmPrincipal, ByVal intMilisegundos As Integer) As clsDispositivoGrabacion
         Dim clsReproductor As clsDispositivoGrabacion = fntCampo(Of clsAdquisicion)(frm, "_clsAdquisicion").proDispositivoGrabacion
         frm.mnuAdqGraba.PerformClick()
         subEspera(intMilisegundos)
         frm.mnuAdqPara.PerformClick()
         frm.mnuAdqDispositivoGrabacion.PerformClick()
-        clsReproductor.proFicheroDatos = Directory.GetFiles(Path.Combine(gstrDirectorioDatos, "GrabacionesBuffer"), "*.BUF").Single()
-        clsReproductor.proModoEjecucion = enuModo
+        Dim strGrabacion As String = Directory.GetFiles(Path.Combine(gstrDirectorioDatos, "GrabacionesBuffer"), "*.BUF").Single()
+        subRespondeFichero(strGrabacion)
+        frm.mnuAdqGrabaciones.PerformClick()
+        Assert.Equal(strGrabacion, clsReproductor.proFicheroDatos)
         Return clsReproductor
     End Function
 
@@ -86,19 +88,39 @@ Public Class RatasTests
     End Sub
 
     ''' <summary>
-    ''' Answers, from a timer, the first dialog of type T that opens, after handing it to subAccion.
+    ''' Answers, from a timer, the next modal dialog of type T that opens, after handing it to
+    ''' subAccion. Mono's message boxes and file dialogs are Forms of their own types.
     ''' </summary>
-    Private Shared Sub subResponde(Of T As Form)(ByVal subAccion As Action(Of T), ByVal enuRespuesta As DialogResult)
+    Friend Shared Sub subResponde(Of T As Form)(ByVal subAccion As Action(Of T), ByVal enuRespuesta As DialogResult)
         Dim tmrRespuesta As New Timer With {.Interval = 100}
         AddHandler tmrRespuesta.Tick,
             Sub()
-                Dim frmDialogo As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                Dim frmDialogo As T = Application.OpenForms.OfType(Of T)().LastOrDefault(Function(frm) frm.Modal AndAlso frm.Visible)
                 If frmDialogo Is Nothing Then Return
                 tmrRespuesta.Stop()
-                subAccion(frmDialogo)
+                subAccion?.Invoke(frmDialogo)
                 frmDialogo.DialogResult = enuRespuesta
             End Sub
         tmrRespuesta.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next file dialog with strFichero, typed into it and accepted with its button.
+    ''' </summary>
+    Private Shared Sub subRespondeFichero(ByVal strFichero As String, Optional ByVal subDespues As Action = Nothing)
+        subResponde(Of Form)(Sub(frmDialogo)
+                                 Dim dlgFichero As FileDialog = fntCampo(Of FileDialog)(frmDialogo, "owner")
+                                 CType(GetType(FileDialog).GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlgFichero), ComboBox).Text = strFichero
+                                 subDespues?.Invoke()
+                                 CType(GetType(FileDialog).GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlgFichero), Button).PerformClick()
+                             End Sub, DialogResult.OK)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next message box, handing its text to subMensaje.
+    ''' </summary>
+    Private Shared Sub subRespondeMensaje(ByVal subMensaje As Action(Of String))
+        subResponde(Of Form)(Sub(frmMensaje) subMensaje(fntCampo(Of String)(frmMensaje, "msgbox_text")), DialogResult.OK)
     End Sub
 
     <Fact>
@@ -140,31 +162,25 @@ Public Class RatasTests
     End Sub
 
     <Fact>
-    Public Sub GrabacionSeReproduceEnModoManualYUnPasoAvanzaElMarco()
+    Public Sub ModoDemandaEstaFueraDeLaLicenciaLibreYNoPinta()
         Dim frm As frmPrincipal = fntPrincipal()
         Dim clsGrafico As clsGrafico = fntCampo(Of clsGrafico)(frm, "_clsGrafico")
-        fntGrabaYElige(frm, 2500, clsDispositivoGrabacion.enuModoEjecucion.gManual)
+        Dim strMensajes As String = Nothing
+        ' As an Adquisición.ini written by a licensed version may hold it.
+        fntGrabaYElige(frm, 500).proModoEjecucion = clsDispositivoGrabacion.enuModoEjecucion.Demanda
+        subResponde(Of frmError)(Sub(frmError) strMensajes = frmError.Controls.OfType(Of TextBox).Single().Text, DialogResult.OK)
         frm.mnuAdqInicia.PerformClick()
-        Dim intPrimerMarco As Integer = clsGrafico.proTrazoMuestras(2)
-        frm.mnuAdqNavDelante.PerformClick()
 
-        Assert.False(frm.mnuAdqGraba.Visible)
-        Assert.InRange(intPrimerMarco, 150, 260)
-        Assert.Equal(1.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0))
-        Assert.InRange(clsGrafico.proTrazoMuestras(2) - intPrimerMarco, intPrimerMarco - 110, intPrimerMarco - 90)
-        ' 5 divisions forward from the menu, back from the toolbar, then 1 back.
-        frm.mnuAdqNavDelanteX.PerformClick()
-        Assert.Equal(6.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0))
-        subPulsaBarra(frm, frm.cmdtbNavAtrasX)
-        subPulsaBarra(frm, frm.cmdtbNavAtras)
-        Assert.Equal(0.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0))
+        Assert.Contains("Dispositivo Grabación: la licencia de esta versión no incluye el modo Demanda", strMensajes)
+        Assert.Equal(0, clsGrafico.proTrazoMuestras(0))
+        Assert.Equal(clsAdquisicion.enuEstado.Inactivo, fntCampo(Of clsAdquisicion)(frm, "_clsAdquisicion").proEstado)
     End Sub
 
     <Fact>
     Public Sub GrabacionSeReproduceEnContinuoAlRitmoGrabado()
         Dim frm As frmPrincipal = fntPrincipal()
         Dim clsGrafico As clsGrafico = fntCampo(Of clsGrafico)(frm, "_clsGrafico")
-        Dim clsReproductor As clsDispositivoGrabacion = fntGrabaYElige(frm, 1000, clsDispositivoGrabacion.enuModoEjecucion.Continuo)
+        Dim clsReproductor As clsDispositivoGrabacion = fntGrabaYElige(frm, 1000)
         Dim intGrabadas As Integer = clsGrafico.proTrazoMuestras(0)
         frm.mnuAdqInicia.PerformClick()
         subEspera(500)
@@ -250,6 +266,14 @@ Public Class RatasTests
         frm.mnuViRestauraMaximosMinimos.PerformClick()
         Assert.Equal(0.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 1))
         Assert.Equal(200.0F, clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.gEjeY, 1))
+
+        ' A minimum that is not below the maximum is refused, and the axis keeps its range.
+        Dim blnRechazo As Boolean
+        subResponde(Of frmZoomManual)(Sub(frmZoom) frmZoom.cntFrecuenciaMinimo.proCajaTexto = "250", DialogResult.OK)
+        subResponde(Of frmError)(Sub(frmError) blnRechazo = True, DialogResult.OK)
+        frm.mnuViZoomManual.PerformClick()
+        Assert.True(blnRechazo)
+        Assert.Equal(0.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 1))
     End Sub
 
     <Fact>
@@ -284,6 +308,116 @@ Public Class RatasTests
         Assert.Equal("frmPrin-Salir aplicación", strPregunta)
         Assert.False(gblnSalidaAplicacion)
         Assert.True(frm.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ParaDuranteUnaMuestraDejaLaGrabacionEntera()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim clsUSB As clsDispositivoUSBDRV = fntCampo(Of clsAdquisicion)(frm, "_clsAdquisicion").proDispositivoUSBDRV
+        Dim intGrabadas As Integer
+        Dim blnParar As Boolean
+        ' frmPrincipal lets other messages through while it handles a sample, and records the sample
+        ' afterwards. After a pause several samples fall due at once, so a stop posted at the first
+        ' is handled inside the next.
+        AddHandler clsUSB.evtInstProximoDato,
+            Sub()
+                If clsUSB.proInstGrabacionActiva Then intGrabadas += 1
+                If blnParar Then frm.BeginInvoke(New MethodInvoker(AddressOf frm.mnuAdqPara.PerformClick))
+                blnParar = False
+            End Sub
+        frm.mnuAdqGraba.PerformClick()
+        subEspera(300)
+        Threading.Thread.Sleep(200)
+        blnParar = True
+        subEspera(300)
+
+        Assert.Equal(clsAdquisicion.enuEstado.Inactivo, fntCampo(Of clsAdquisicion)(frm, "_clsAdquisicion").proEstado)
+        Assert.Equal(12L + 16 * intGrabadas, New FileInfo(Directory.GetFiles(Path.Combine(gstrDirectorioDatos, "GrabacionesBuffer")).Single()).Length)
+    End Sub
+
+    <Fact>
+    Public Sub HerramientasAnalizanYConviertenLaGrabacionYRechazanUnaIlegible()
+        Dim frm As frmPrincipal = fntPrincipal()
+        frm.cntCanalAmplitud.value = 255
+        Dim strGrabacion As String = fntGrabaYElige(frm, 500).proFicheroDatos
+        Dim intMuestras As Long = (New FileInfo(strGrabacion).Length - 12) \ 16
+        Dim strAnalisis() As String = Nothing
+        Dim strIlegible As String = Nothing
+        Dim strMensaje As String = Nothing
+        File.WriteAllText(Path.Combine(Path.GetDirectoryName(strGrabacion), "rota.BUF"), "no")
+        subResponde(Of frmHerramientasAnalisisDatos)(Sub(frmAnalisis)
+                                                          frmAnalisis.lstGrabaciones.SelectedItem = Path.GetFileName(strGrabacion)
+                                                          strAnalisis = frmAnalisis.txtResultados.Lines
+                                                          frmAnalisis.lstGrabaciones.SelectedItem = "rota.BUF"
+                                                          strIlegible = frmAnalisis.txtResultados.Text
+                                                      End Sub, DialogResult.OK)
+        frm.mnuHerMotorAnalisis.PerformClick()
+        Assert.Equal("Muestras: " & intMuestras, strAnalisis(0))
+        Assert.Equal("Canal 0: mínimo " & 5.0.ToString("0.000") & ", máximo " & 5.0.ToString("0.000") & ", media " & 5.0.ToString("0.000"), strAnalisis(2))
+        Assert.StartsWith("No se puede leer la grabación", strIlegible)
+
+        subRespondeFichero(strGrabacion, Sub() subRespondeMensaje(Sub(strTexto) strMensaje = strTexto))
+        frm.mnuHerMotorAccess.PerformClick()
+        Dim strTabla() As String = File.ReadAllLines(Path.ChangeExtension(strGrabacion, ".txt"))
+        Assert.Equal("La tabla se ha escrito en " & Path.ChangeExtension(strGrabacion, ".txt"), strMensaje)
+        Assert.Equal(intMuestras + 1, strTabla.Length)
+        Assert.StartsWith("0" & vbTab & "5" & vbTab, strTabla(1))
+        Assert.EndsWith(vbTab & "22", strTabla(1))
+    End Sub
+
+    <Fact>
+    Public Sub TestDispositivoLeeLaAmplitudQueFijaLaBarra()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim strMensaje As String = Nothing
+        frm.cntCanalAmplitud.value = 128
+        frm.mnuAdqInicia.PerformClick()
+        subEspera(200)
+        frm.mnuAdqPara.PerformClick()
+        subRespondeMensaje(Sub(strTexto) strMensaje = strTexto)
+        frm.mnuAdqDispositivoTest.PerformClick()
+        ' 128 of 255 on the 4095 of the A/D converter.
+        Assert.Equal("Lectura A/D: 2056", strMensaje)
+    End Sub
+
+    <Fact>
+    Public Sub PropiedadesMuestranLaVelocidadDelDispositivoYLasUnidades()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim strVelocidad As String = Nothing
+        Dim strUnidades As String = Nothing
+        subResponde(Of frmAdqPropiedades)(Sub(frmPropiedades)
+                                              strVelocidad = frmPropiedades.cboMuestras.Text
+                                              strUnidades = frmPropiedades.lblNumeroUnidades.Text
+                                          End Sub, DialogResult.OK)
+        frm.mnuAdqPropiedades.PerformClick()
+        Assert.Equal("[00100] 100 M", strVelocidad)
+        Assert.Equal("5", strUnidades)
+    End Sub
+
+    <Fact>
+    Public Sub GuardarImagenEscribeElGraficoEnElFormatoElegido()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim strImagen As String = Path.Combine(gstrDirectorioDatos, "grafico.bmp")
+        subRespondeFichero(strImagen)
+        frm.mnuArcGuardarImagenComo.PerformClick()
+        Using bmpImagen As New Bitmap(strImagen)
+            Assert.Equal(Imaging.ImageFormat.Bmp, bmpImagen.RawFormat)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ImprimirTrasLaPresentacionPreliminarSaleEnLaImpresora()
+        Dim frm As frmPrincipal = fntPrincipal()
+        Dim strCarpeta As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim fntUltimo As Func(Of Date) = Function() If(Directory.Exists(strCarpeta), Directory.GetFiles(strCarpeta, "*.pdf").Select(AddressOf File.GetLastWriteTimeUtc).DefaultIfEmpty().Max(), Date.MinValue)
+        Dim dtmAntes As Date = fntUltimo()
+        subResponde(Of PrintPreviewDialog)(Nothing, DialogResult.OK)
+        frm.mnuArcPresentacionPreliminar.PerformClick()
+        frm.mnuArcImprimir.PerformClick()
+        Dim dtmLimite As Date = Date.Now.AddSeconds(30)
+        Do While fntUltimo() = dtmAntes AndAlso Date.Now < dtmLimite
+            subEspera(200)
+        Loop
+        Assert.NotEqual(dtmAntes, fntUltimo())
     End Sub
 
 End Class

@@ -413,9 +413,12 @@ Public Class clsGrafico
 
     Public Sub subImprimeVistaPreliminar(ByVal clsError As clsError)
         subEjecuta(clsError, Sub()
+                                 ' The preview leaves its own controller on the document: the printer's is put back.
+                                 Dim ctlImpresora As Printing.PrintController = docImpresion.PrintController
                                  Using dlgVista As New PrintPreviewDialog With {.Document = docImpresion}
                                      dlgVista.ShowDialog()
                                  End Using
+                                 docImpresion.PrintController = ctlImpresora
                              End Sub)
     End Sub
 

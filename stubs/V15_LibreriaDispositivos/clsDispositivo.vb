@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Stand-in for the device base of V15_LibreriaDispositivos, which is not to be had. A device, once
 ''' started, delivers its samples on a timer as they fall due, raising evtInstProximoDato for each
-''' and evtInstUnidadTiempo once a second; its settings are shown in a dialog and kept in its
-''' section of Adquisición.ini.
+''' and evtInstUnidadTiempo once a second, unless its licence flag on clsAdquisicion is off; its
+''' settings are shown in a dialog and kept in its section of Adquisición.ini.
 ''' </summary>
 Public MustInherit Class clsDispositivo
 
@@ -38,6 +38,7 @@ Public MustInherit Class clsDispositivo
     ''' </summary>
     Public ReadOnly intInstRetardoEscala As Integer = 1000
 
+    Protected ReadOnly _clsAdquisicion As clsAdquisicion
     Private ReadOnly _enuTipo As enuTipo
     Private ReadOnly _strTipoTexto As String
     Private ReadOnly _bytEmisionDatos(7) As Byte
@@ -49,6 +50,7 @@ Public MustInherit Class clsDispositivo
     Protected _udtDatoBuffer As clsAdquisicion.udtDatoBuffer
 
     Protected Sub New(ByVal clsAdquisicion As clsAdquisicion, ByVal enuTipo As enuTipo, ByVal strTipoTexto As String)
+        _clsAdquisicion = clsAdquisicion
         _enuTipo = enuTipo
         _strTipoTexto = strTipoTexto
         _udtDatoBuffer.sngValores = New Single(clsAdquisicion.proSenalesAnalogicas - 1) {}
@@ -93,11 +95,38 @@ Public MustInherit Class clsDispositivo
     End Property
 
     Public Overridable Sub subInstInicia(ByVal clsError As clsError)
+        If Not fntLicenciaActiva(clsError) Then Return
         _clsErrorMuestreo = clsError
         _intProximaUnidad = intInstRetardoEscala
         _intMuestrasEntregadas = 0
         tmrMuestreo.Start()
     End Sub
+
+    ''' <summary>
+    ''' Whether the licence flags the program set on clsAdquisicion let the device run as it is
+    ''' set; if not, clsError says why.
+    ''' </summary>
+    Protected Function fntLicenciaActiva(ByVal clsError As clsError) As Boolean
+        Dim strRechazo As String = fntLicenciaRechazo()
+        If strRechazo <> "" Then clsError.subAnadeMensaje("Dispositivo " & _strTipoTexto & ": " & strRechazo)
+        Return strRechazo = ""
+    End Function
+
+    ''' <summary>
+    ''' Why the licence refuses the device, or "" when it lets it run.
+    ''' </summary>
+    Protected Overridable Function fntLicenciaRechazo() As String
+        Dim blnActivo As Boolean
+        Select Case _enuTipo
+            Case enuTipo.Serie
+                blnActivo = _clsAdquisicion.proLicActivoDispositivoSerie
+            Case enuTipo.USBDRV
+                blnActivo = _clsAdquisicion.proLicActivoDispositivoUSBDRV
+            Case Else
+                blnActivo = _clsAdquisicion.proLicActivoDispositivoGrabacion
+        End Select
+        Return If(blnActivo, "", "la licencia de esta versión no lo incluye")
+    End Function
 
     Public Overridable Sub subInstPara(ByVal clsError As clsError)
         tmrMuestreo.Stop()
@@ -169,6 +198,7 @@ Public MustInherit Class clsDispositivo
             If frmPropiedades.ShowDialog() <> DialogResult.OK Then Return
             For intI As Integer = 0 To proClaves.Length - 1
                 Try
+                    subAjusteComprueba(proClaves(intI), frmPropiedades.proValores(intI))
                     proAjuste(proClaves(intI)) = frmPropiedades.proValores(intI)
                 Catch excepcion As Exception
                     clsError.subAnadeMensaje(proClaves(intI) & ": " & excepcion.Message)
@@ -176,6 +206,12 @@ Public MustInherit Class clsDispositivo
             Next
         End Using
         If clsError.proHayErrores Then Call New frmError().enuMuestraError("Dispositivo " & _strTipoTexto, clsError)
+    End Sub
+
+    ''' <summary>
+    ''' Throws when the dialog's value of a setting may not be taken.
+    ''' </summary>
+    Protected Overridable Sub subAjusteComprueba(ByVal strClave As String, ByVal strValor As String)
     End Sub
 
     ''' <summary>

@@ -2,7 +2,8 @@
 ''' Stand-in for the recording player of V15_LibreriaDispositivos, which is not to be had: it plays
 ''' a .BUF recording back, its records in order. In manual mode (Demanda) the program places it with
 ''' enuInstFijaMuestraInicial and reads record by record; in continuous mode it delivers the records
-''' at their recorded pace once started. proEstado turns gEOF with the last record.
+''' at their recorded pace once started. proEstado turns gEOF with the last record. A mode runs, and
+''' is taken from the settings dialog, only while its licence flag on clsAdquisicion is set.
 ''' </summary>
 Public Class clsDispositivoGrabacion
     Inherits clsDispositivo
@@ -26,7 +27,7 @@ Public Class clsDispositivoGrabacion
         proInstMuestrasMaximas = 0
     End Sub
 
-    Public Property proModoEjecucion() As enuModoEjecucion = enuModoEjecucion.Demanda
+    Public Property proModoEjecucion() As enuModoEjecucion = enuModoEjecucion.Continuo
     ''' <summary>
     ''' The divisions of a big step in manual mode.
     ''' </summary>
@@ -65,6 +66,7 @@ Public Class clsDispositivoGrabacion
     ''' </summary>
     Public Overrides Sub subInstInicia(ByVal clsError As clsError)
         subCierra()
+        If Not fntLicenciaActiva(clsError) Then Return
         Try
             _clsLector = New clsRecorreBuffer(_strFicheroDatos)
         Catch excepcion As Exception
@@ -124,6 +126,24 @@ Public Class clsDispositivoGrabacion
         subInstProximoDato(clsError)
         Return True
     End Function
+
+    ''' <summary>
+    ''' Why the licence refuses a mode, or "" when it lets it run.
+    ''' </summary>
+    Private Function fntModoRechazo(ByVal enuModo As enuModoEjecucion) As String
+        If enuModo = enuModoEjecucion.Demanda Then Return If(_clsAdquisicion.proLicActivoModoDemanda, "", "la licencia de esta versión no incluye el modo Demanda")
+        Return If(_clsAdquisicion.proLicActivoModoInstantaneo, "", "la licencia de esta versión no incluye el modo Continuo")
+    End Function
+
+    Protected Overrides Function fntLicenciaRechazo() As String
+        Dim strRechazo As String = MyBase.fntLicenciaRechazo()
+        Return If(strRechazo = "", fntModoRechazo(proModoEjecucion), strRechazo)
+    End Function
+
+    Protected Overrides Sub subAjusteComprueba(ByVal strClave As String, ByVal strValor As String)
+        Dim strRechazo As String = If(strClave = CONST_MODO, fntModoRechazo(CType(CInt(strValor), enuModoEjecucion)), "")
+        If strRechazo <> "" Then Throw New InvalidOperationException(strRechazo)
+    End Sub
 
     Friend Overrides ReadOnly Property proClaves() As String()
         Get

@@ -18,14 +18,12 @@ Public Class clsDispositivoUSBDRV
     Private Const CONST_MUESTRAS As String = "Muestras por Segundo"
     Private Const CONST_HARDWARE As String = "Hardware"
 
-    Private ReadOnly _clsAdquisicion As clsAdquisicion
     Private ReadOnly _bytRecepcionDatos(1) As Byte
     Private _enuRecepcionComando As enuComandos
     Private _clsGrabacion As clsRecorreBuffer
 
     Public Sub New(ByVal clsAdquisicion As clsAdquisicion)
         MyBase.New(clsAdquisicion, enuTipo.USBDRV, "USB-DRV")
-        _clsAdquisicion = clsAdquisicion
     End Sub
 
     Public Property proEmisionComando() As enuComandos
