@@ -105,6 +105,9 @@ Public Class LibRatasTests
             Next
             Assert.Equal(0.01F, cntTiempo.proTiempoDivisionValor)
             Assert.False(cntTiempo.cmdTiempoEscalaBaja.Enabled)
+            ' Set straight from one end to the other, as a configuration read may do.
+            cntTiempo.proTiempoDivisionEscala = cntTemporalPropiedades.enuEscala.gMaximo
+            Assert.True(cntTiempo.cmdTiempoEscalaBaja.Enabled)
             Assert.Contains(cntTemporalPropiedades.enuInterrupcion.gEscala, lstOrigenes)
 
             cntTiempo.cboTiempoUnidades.SelectedIndex = 4

@@ -79,6 +79,13 @@ Public Class RatasTests
         Return fntAbrePrincipal()
     End Function
 
+    ''' <summary>
+    ''' The visible sample count, as V4.0-Ratas.ini may hold it.
+    ''' </summary>
+    Private Shared Sub subMuestrasVisibles(ByVal frm As frmPrincipal, ByVal intMuestras As Integer)
+        GetType(frmPrincipal).GetField("_intVisualizaMuestrasVisibles", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, intMuestras)
+    End Sub
+
     Private Shared Sub subEspera(ByVal intMilisegundos As Integer)
         Dim dtmFin As Date = Date.Now.AddMilliseconds(intMilisegundos)
         Do While Date.Now < dtmFin
@@ -139,6 +146,8 @@ Public Class RatasTests
     Public Sub AdquisicionDesdeElMenuPintaLaLecturaDelEstimulador()
         Dim frm As frmPrincipal = fntPrincipal()
         frm.cntCanalAmplitud.value = 255
+        ' Exactly what 100 M/s gives at 1 sg/div over 5 units.
+        subMuestrasVisibles(frm, 500)
         frm.mnuAdqInicia.PerformClick()
         subEspera(1200)
         frm.mnuAdqPara.PerformClick()
@@ -325,6 +334,7 @@ Public Class RatasTests
                 If blnParar Then frm.BeginInvoke(New MethodInvoker(AddressOf frm.mnuAdqPara.PerformClick))
                 blnParar = False
             End Sub
+        subMuestrasVisibles(frm, 500)
         frm.mnuAdqGraba.PerformClick()
         subEspera(300)
         Threading.Thread.Sleep(200)
@@ -391,6 +401,19 @@ Public Class RatasTests
         frm.mnuAdqPropiedades.PerformClick()
         Assert.Equal("[00100] 100 M", strVelocidad)
         Assert.Equal("5", strUnidades)
+
+        ' At 2.5 sg/div, accepting the recording device's own settings keeps a count at the cap.
+        Dim strMuestras As String = Nothing
+        fntGrabaYElige(frm, 300)
+        frm.CntTemporalPropiedades1.cmdTiempoEscalaSube.PerformClick()
+        subResponde(Of frmAdqPropiedades)(Sub(frmPropiedades)
+                                              frmPropiedades.txtMuestrasMaximas.Text = "1249"
+                                              subResponde(Of frmAjustes)(Nothing, DialogResult.OK)
+                                              frmPropiedades.cmdPropiedadesDispositivo.PerformClick()
+                                              strMuestras = frmPropiedades.txtMuestrasMaximas.Text
+                                          End Sub, DialogResult.OK)
+        frm.mnuAdqPropiedades.PerformClick()
+        Assert.Equal("1249", strMuestras)
     End Sub
 
     <Fact>

@@ -155,6 +155,7 @@ Public Class cntCanal
 
 
         Catch ex As Exception
+            FileClose(intFichero)
             ' Errors are collected in clsError and never thrown, so the caller has to inspect
             ' clsError after the call.
             clsError.subAnadeMensaje(ex)
@@ -259,13 +260,13 @@ Public Class cntCanal
                 End If
             End If
         End With
+        frmPropiedades.Dispose()
     End Sub
     '****************************************************************
     'Permite detectar cambios de estado del control
     '****************************************************************
     Private Sub chkCanalVisible_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCanalVisible.CheckedChanged
-        ' Changing Checked through proVisible also triggers this handler, so that setter can
-        ' produce two gVisible events for one change.
+        ' proVisible keeps this handler quiet and raises gVisible itself.
         If _blnInterrupcionesActivas Then
             RaiseEvent evtPropiedadesModificadas(Me, enuInterrupcion.gVisible)
         End If
@@ -286,9 +287,11 @@ Public Class cntCanal
         End Get
         Set(ByVal value As Int16)
             _shtId = value
-            ' Id 0 only disables the check box; nothing here enables it again.
+            ' Id 0 disables the check box; a later nonzero id enables it again.
             If _shtId = 0 Then
                 chkCanalVisible.Enabled = False
+            Else
+                chkCanalVisible.Enabled = True
             End If
         End Set
     End Property
@@ -303,7 +306,11 @@ Public Class cntCanal
             Return chkCanalVisible.Checked
         End Get
         Set(ByVal value As Boolean)
+            ' CheckedChanged is kept quiet, so listeners are notified once, below.
+            Dim blnInterrupciones As Boolean = _blnInterrupcionesActivas
+            _blnInterrupcionesActivas = False
             chkCanalVisible.Checked = value
+            _blnInterrupcionesActivas = blnInterrupciones
             If _blnInterrupcionesActivas Then
                 RaiseEvent evtPropiedadesModificadas(Me, enuInterrupcion.gVisible)
             End If

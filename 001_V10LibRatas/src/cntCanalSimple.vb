@@ -131,11 +131,10 @@ Public Class cntCanalSimple
     ''' thrown.
     ''' </summary>
     Public Sub subConfiguracionGuarda(ByRef clsError As V15_LibClasesVB.clsError, ByVal strFichero As String)
+        '... Variables auxiliares
+        Dim intVarAux As Integer    ' Fichero para la escritura / Lectura del paquete
 
         Try
-            '... Variables auxiliares
-            Dim intVarAux As Integer    ' Fichero para la escritura / Lectura del paquete
-
 
             '... Abrimos el fichero de configuración
             intVarAux = FreeFile()
@@ -160,6 +159,7 @@ Public Class cntCanalSimple
             FileClose(intVarAux)
 
         Catch erError As Exception
+            FileClose(intVarAux)
             '... Asignemos una nueva descripción al error
             clsError.subAnadeMensaje(erError)
         End Try
@@ -239,6 +239,7 @@ Public Class cntCanalSimple
             End If
 
         End If
+        objContadorDigitalPropiedades.Dispose()
 
     End Sub
 
@@ -251,8 +252,7 @@ Public Class cntCanalSimple
     ''' 31/10/2005	Created
     ''' </history>
     Private Sub chkCanalVisible_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCanalVisible.CheckedChanged
-        ' Setting proVisible to a different value with interrupts active also ends up here through
-        ' CheckedChanged. A user click raises gVisible only through this handler.
+        ' A user click raises gVisible only through this handler; proVisible keeps it quiet.
         If _blnInterrupcionesActivas Then
             '... Enviamos interrupción
             RaiseEvent evtPropiedadesModificadas(Me, enuInterrupcion.gVisible)
@@ -292,12 +292,13 @@ Public Class cntCanalSimple
             Return _shtId
         End Get
         Set(ByVal Value As Short)
-            ' When the id is 0, the visibility checkbox is disabled. Nothing here enables it again
-            ' for a later nonzero id.
+            ' When the id is 0, the visibility checkbox is disabled; a later nonzero id enables it.
             _shtId = Value
             'Dependiendo de su valor, mostramos o no el checkbox de selección del canal
             If _shtId = 0 Then
                 Me.chkCanalVisible.Enabled = False
+            Else
+                Me.chkCanalVisible.Enabled = True
             End If
         End Set
     End Property
@@ -320,9 +321,11 @@ Public Class cntCanalSimple
             Return Me.chkCanalVisible.Checked
         End Get
         Set(ByVal Value As Boolean)
-            ' Changing Checked fires CheckedChanged, which raises gVisible on its own when
-            ' interrupts are active, before the check below runs.
+            ' CheckedChanged is kept quiet, so listeners are notified once, below.
+            Dim blnInterrupcionesActivas As Boolean = _blnInterrupcionesActivas
+            _blnInterrupcionesActivas = False
             Me.chkCanalVisible.Checked = Value
+            _blnInterrupcionesActivas = blnInterrupcionesActivas
 
             '... Enviamos interrupción
             If _blnInterrupcionesActivas Then

@@ -138,8 +138,10 @@ Partial Public Class cntTemporalPropiedades
         Select Case _enuTiempoDivisionEscala
             Case enuEscala.gMaximo  'En este caso deshabilitamos el botón para incrementar la escala
                 cmdTiempoEscalaSube.Enabled = False
+                cmdTiempoEscalaBaja.Enabled = True
             Case enuEscala.gMinimo  'En este caso deshabilitamos el botón para decentar la escala
                 cmdTiempoEscalaBaja.Enabled = False
+                cmdTiempoEscalaSube.Enabled = True
             Case Else               'En cualquier otro caso habilitamos los botones
                 cmdTiempoEscalaSube.Enabled = True
                 cmdTiempoEscalaBaja.Enabled = True
@@ -175,6 +177,7 @@ Partial Public Class cntTemporalPropiedades
 
             FileClose(hFich)
         Catch objExcepcion As Exception
+            FileClose(hFich)
             clsError.subAnadeMensaje(objExcepcion)
         End Try
     End Sub
@@ -206,6 +209,8 @@ Partial Public Class cntTemporalPropiedades
         ' This leaves the panel at 147 x 56.
         pnlBase.Height = Me.Height - 3      'Acopla al tamaño del contenedor
         pnlBase.Width = Me.Width - 3        'Acopla al tamaño del contenedor
+
+        MyBase.OnResize(e)
     End Sub
 #End Region
 
@@ -289,8 +294,8 @@ Partial Public Class cntTemporalPropiedades
             Return _enuTiempoDivisionEscala
         End Get
         Set(ByVal value As enuEscala)
-            If value = enuEscala.gMinimo Then value = enuEscala.gMinimo
-            If value = enuEscala.gMaximo Then value = enuEscala.gMaximo
+            If value < enuEscala.gMinimo Then value = enuEscala.gMinimo
+            If value > enuEscala.gMaximo Then value = enuEscala.gMaximo
 
             _enuTiempoDivisionEscala = value
 
@@ -321,9 +326,11 @@ Partial Public Class cntTemporalPropiedades
             Return cboTiempoUnidades.SelectedIndex
         End Get
         Set(ByVal Value As enuUnidades)
-            ' When the index really changes, the combo handler has already raised gUnidades, so
-            ' listeners are notified again by the next line.
+            ' The combo handler is kept quiet, so listeners are notified once, by the last line.
+            Dim blnInterrupciones As Boolean = _blnInterrupcionesActivas
+            _blnInterrupcionesActivas = False
             cboTiempoUnidades.SelectedIndex = Value
+            _blnInterrupcionesActivas = blnInterrupciones
             If _blnInterrupcionesActivas = True Then RaiseEvent evtPropiedadesModificadas(Me, enuInterrupcion.gUnidades)
         End Set
     End Property

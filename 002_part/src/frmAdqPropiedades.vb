@@ -42,9 +42,7 @@ Public Class frmAdqPropiedades
     End Sub
 
     ''' <summary>
-    ''' The load flag stays True while the serial and USB combos are filled, so the change handlers
-    ''' return early. In the recording case it is cleared before the item is selected. That
-    ''' selection then runs cboMuestras_SelectedIndexChanged while scale and units are still 0.
+    ''' The load flag stays True while the combo is filled, so the change handlers return early.
     ''' </summary>
     Private Sub subInvocacionDespuesConstructor(ByVal enuTipo As clsDispositivo.enuTipo, ByRef clsDispositivoGrabacion As clsDispositivoGrabacion, ByRef clsDispositivoSerie As clsDispositivoSerie, ByRef clsDispositivoUSBDRV As clsDispositivoUSBDRV)
 
@@ -66,9 +64,6 @@ Public Class frmAdqPropiedades
             Select Case _enuTipo
 
                 Case clsDispositivo.enuTipo.CLASE_GRABACION
-
-                    'Variable para controlar cuándo se están cargando valores en la aplicación.
-                    _blnProcesoCarga = False
 
                     'Inicializamos la imagen del botón
                     Me.cmdPropiedadesDispositivo.Image = gclsImagenes.proIcoIcono16(clsImagenes.enuIconos16.ICO16_GRABACION).ToBitmap()
@@ -207,7 +202,7 @@ Public Class frmAdqPropiedades
 
                 Case clsDispositivo.enuTipo.CLASE_GRABACION
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoGrabacion.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1 Then
-                        .txtMuestrasMaximas.Text = (_clsDispositivoGrabacion.proInstMuestrasMaximas * _shtNumeroUnidades - 1).ToString
+                        .txtMuestrasMaximas.Text = (_clsDispositivoGrabacion.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If
                     .lblValorMaximo.Text = (_clsDispositivoGrabacion.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
 
@@ -218,7 +213,7 @@ Public Class frmAdqPropiedades
                     ' value, 1000, fits in a Short.
                     _clsDispositivoSerie.proInstMuestrasMaximas = CShort(CInt(Me.cboMuestras.Text.Substring(1, 5)))
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoSerie.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1 Then
-                        .txtMuestrasMaximas.Text = (_clsDispositivoSerie.proInstMuestrasMaximas * _shtNumeroUnidades - 1).ToString
+                        .txtMuestrasMaximas.Text = (_clsDispositivoSerie.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If
                     .lblValorMaximo.Text = (_clsDispositivoSerie.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
 
@@ -227,7 +222,7 @@ Public Class frmAdqPropiedades
                 Case clsDispositivo.enuTipo.CLASE_USB_DRV_PROPIETARIO
                     _clsDispositivoUSBDRV.proInstMuestrasMaximas = CShort(CInt(Me.cboMuestras.Text.Substring(1, 5)))
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1 Then
-                        .txtMuestrasMaximas.Text = (_clsDispositivoUSBDRV.proInstMuestrasMaximas * _shtNumeroUnidades - 1).ToString
+                        .txtMuestrasMaximas.Text = (_clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If
                     .lblValorMaximo.Text = (_clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
 
@@ -276,11 +271,8 @@ Public Class frmAdqPropiedades
                     '********************************************************************
 
                 Case clsDispositivo.enuTipo.CLASE_USB_DRV_PROPIETARIO
-                    ' Unlike the other sources, rate × scale is rounded to an integer before it is
-                    ' multiplied by units. For example, with 5 × 0.3 = 1.5, CInt gives 2, and with
-                    ' 4 units the cap is 7.
-                    If CInt(.txtMuestrasMaximas.Text) >= CInt(_clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal) * _shtNumeroUnidades - 1 Then
-                        .txtMuestrasMaximas.Text = (CInt(_clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal) * _shtNumeroUnidades - 1).ToString
+                    If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoUSBDRV.proInstMuestrasMaximas * _shtNumeroUnidades * _dblEscalaTemporal - 1 Then
+                        .txtMuestrasMaximas.Text = (_clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If
 
                     '********************************************************************
@@ -325,7 +317,7 @@ Public Class frmAdqPropiedades
 
                         '********************************************************************
 
-                        .lblValorMaximo.Text = (_clsDispositivoGrabacion.proInstMuestrasMaximas * _shtNumeroUnidades - 1).ToString
+                        .lblValorMaximo.Text = (_clsDispositivoGrabacion.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
 
                         '********************************************************************
 
@@ -333,7 +325,7 @@ Public Class frmAdqPropiedades
 
                         '********************************************************************
 
-                        .lblValorMaximo.Text = (_clsDispositivoSerie.proInstMuestrasMaximas * _shtNumeroUnidades - 1).ToString
+                        .lblValorMaximo.Text = (_clsDispositivoSerie.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
 
                         '********************************************************************
 
@@ -341,7 +333,7 @@ Public Class frmAdqPropiedades
 
                         '********************************************************************
 
-                        .lblValorMaximo.Text = (_clsDispositivoUSBDRV.proInstMuestrasMaximas * _shtNumeroUnidades - 1).ToString
+                        .lblValorMaximo.Text = (_clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
 
                         '********************************************************************
 
@@ -391,8 +383,8 @@ Public Class frmAdqPropiedades
 
                 End Select
 
-                ' The scale is shown with the unit "V/div" appended.
-                .lblEscalaTemporal.Text = _dblEscalaTemporal.ToString & " V/div"
+                ' The scale is shown with the unit "sg/div" appended.
+                .lblEscalaTemporal.Text = _dblEscalaTemporal.ToString & " sg/div"
             End With
         End Set
     End Property

@@ -26,6 +26,7 @@ Public Class frmInicio
     Private Sub bAutores_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bAutores.Click
         Dim mfrmAutores As New frmAutores
         mfrmAutores.ShowDialog()
+        mfrmAutores.Dispose()
         mfrmAutores = Nothing
     End Sub
 

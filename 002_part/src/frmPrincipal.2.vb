@@ -489,11 +489,11 @@ Partial Public Class frmPrincipal
         If _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas <> 0 Then
 
             'Hay límite de velocidad superior. El valor puede ser superior, entonces hay que corregirlos.
-            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0) > _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor) _
+            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0) >= _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor) _
                Or _intVisualizaMuestrasVisibles < 1 Then
 
                 ' Let L be proInstMuestrasMaximas, T be proTiempoDivisionValor and U be the number
-                ' of units on the time axis. If N/U > L*T, or N < 1, then N becomes L*U*T - 1. For
+                ' of units on the time axis. If N/U >= L*T, or N < 1, then N becomes L*U*T - 1. For
                 ' example, L = 1000, T = 0.01 and U = 10 give 10 samples per division. A requested
                 ' N of 150 (15 per division) is then cut to 99. The minus one keeps N/U just below
                 ' L*T, so the divisor in the next step is 1/U rather than zero.
@@ -506,8 +506,7 @@ Partial Public Class frmPrincipal
             _intVisualizaDistanciaEntreDescartes = CInt(10000 * (1 / (_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor - _intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0))))
             ' The discard interval is 10000 / (L*T - N/U), rounded by CInt. With the numbers above
             ' this is 10000 / (10 - 9.9) = 100000, which is 10000*U whenever the cap was applied.
-            ' If N/U equals L*T exactly, the division gives Infinity and CInt throws
-            ' OverflowException. A very small difference can also overflow Int32. The countdown to
+            ' A very small difference can overflow Int32. The countdown to
             ' the first discard starts at one full interval. None of this runs when L is 0, and
             ' the previous interval values are then kept.
             _intVisualizaProximoDescarte = _intVisualizaDistanciaEntreDescartes
@@ -592,7 +591,7 @@ Partial Public Class frmPrincipal
         If _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas <> 0 Then
 
             'Hay límite de velocidad superior. El valor puede ser superior, entonces hay que corregirlos.
-            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0) > _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor) _
+            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0) >= _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor) _
                Or _intVisualizaMuestrasVisibles < 1 Then
 
                 ' This is the same sample limit and discard arithmetic as in subAdqInicia. Any
@@ -732,6 +731,7 @@ Partial Public Class frmPrincipal
 
         'Los primeros diferentes a los declarables que actuan sobre variables locales. 
         _intVisualizaMuestrasVisibles = frmAdqPropiedades.proMuestrasMaximas
+        frmAdqPropiedades.Dispose()
 
         'Actualizamos los valores de la barra de estado.
         tsslMuestrasMaximasVisualizadas.Text = _intVisualizaMuestrasVisibles.ToString

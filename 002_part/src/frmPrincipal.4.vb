@@ -337,7 +337,7 @@ Partial Public Class frmPrincipal
         Select Case _clsAdquisicion.proDispositivoSerie.proRecepcionComando
             Case clsDispositivoSerie.enuComandos.EstableceModoAdquisicion
 
-                subVisualizaMuestraDatos(clsError, CDbl(udtBuffer.intTiempo) / _clsAdquisicion.proDispositivoUSBDRV.intInstRetardoEscala, udtBuffer.sngValores)
+                subVisualizaMuestraDatos(clsError, CDbl(udtBuffer.intTiempo) / _clsAdquisicion.proDispositivoSerie.intInstRetardoEscala, udtBuffer.sngValores)
         End Select
 
         ' Unlike the USB handler, every event is counted, including replies that were not

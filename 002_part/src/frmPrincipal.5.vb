@@ -61,9 +61,9 @@ Partial Public Class frmPrincipal
         ' The discard gaps are only computed when the device reports a non-zero maximum. Otherwise
         ' the earlier values stay.
         If _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas Then
-            ' Visible samples per X unit may not exceed what the device can deliver per unit. When
-            ' they do, the visible count is lowered to that limit.
-            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.gEjeX, 0)) > _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * CntTemporalPropiedades1.proTiempoDivisionValor Then
+            ' Visible samples per X unit must stay below what the device can deliver per unit. When
+            ' they do not, the visible count is lowered to just under that limit.
+            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.gEjeX, 0)) >= _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * CntTemporalPropiedades1.proTiempoDivisionValor Then
                 ' The minus one keeps the capped count just below the limit, so the difference
                 ' divided by on the next line stays above zero. Example: maximum 1000, division
                 ' 0.5 and 10 units gives 4999, which is 499.9 per unit against 500.
