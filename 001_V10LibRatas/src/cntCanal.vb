@@ -218,7 +218,7 @@ Public Class cntCanal
     '****************************************************************
     Private Sub cmdCanalPropiedades_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCanalPropiedades.Click
         Dim frmPropiedades As New frmCanalPropiedades
-        Dim blnError As Boolean
+        Dim blnInterrupciones As Boolean
 
         'Finalmente, ubicamos el formulario en la posición del botón que ha generado el evento
         With frmPropiedades
@@ -238,7 +238,7 @@ Public Class cntCanal
 
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                 'Bloqueamos las interrupciones
-                blnError = _blnInterrupcionesActivas
+                blnInterrupciones = _blnInterrupcionesActivas
                 _blnInterrupcionesActivas = False
 
                 ' CAMBIOS DE PROPIEDADES
@@ -250,7 +250,7 @@ Public Class cntCanal
                 proGeneradorActivo = .proGeneradorActivo
                 ' Restoring here, before proGeneradorClase, is harmless because that setter raises
                 ' no event.
-                _blnInterrupcionesActivas = blnError
+                _blnInterrupcionesActivas = blnInterrupciones
                 proGeneradorClase = frmPropiedades.proGeneradorClase
 
                 If _blnInterrupcionesActivas Then

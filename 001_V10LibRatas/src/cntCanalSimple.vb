@@ -132,34 +132,34 @@ Public Class cntCanalSimple
     ''' </summary>
     Public Sub subConfiguracionGuarda(ByRef clsError As V15_LibClasesVB.clsError, ByVal strFichero As String)
         '... Variables auxiliares
-        Dim intVarAux As Integer    ' Fichero para la escritura / Lectura del paquete
+        Dim intFichero As Integer    ' Fichero para la escritura / Lectura del paquete
 
         Try
 
             '... Abrimos el fichero de configuración
-            intVarAux = FreeFile()
+            intFichero = FreeFile()
             ' Append mode adds this section after whatever the file already holds. Saving twice
             ' with the same proId writes the section twice.
-            FileOpen(intVarAux, strFichero, OpenMode.Append, OpenAccess.Default, OpenShare.Default, -1)
+            FileOpen(intFichero, strFichero, OpenMode.Append, OpenAccess.Default, OpenShare.Default, -1)
 
             ' Solo almacenamos datos relevantes
-            PrintLine(intVarAux, "[Visualiza-Canal-Simple" & Me.proId & "]")
+            PrintLine(intFichero, "[Visualiza-Canal-Simple" & Me.proId & "]")
             ' ToArgb gives a signed 32-bit value, so opaque red is written as -65536. CInt and
             ' Color.FromArgb in subConfiguracionLee turn it back into the same colour.
-            PrintLine(intVarAux, "Color=" & Me.proColor.ToArgb.ToString)
-            PrintLine(intVarAux, "Fondo Color=" & Me.proFondoColor.ToArgb.ToString)
-            PrintLine(intVarAux, "Grosor Línea=" & Me.proGrosorLinea.ToString)
-            PrintLine(intVarAux, "Texto Canal=" & Me.proCanalTexto)
+            PrintLine(intFichero, "Color=" & Me.proColor.ToArgb.ToString)
+            PrintLine(intFichero, "Fondo Color=" & Me.proFondoColor.ToArgb.ToString)
+            PrintLine(intFichero, "Grosor Línea=" & Me.proGrosorLinea.ToString)
+            PrintLine(intFichero, "Texto Canal=" & Me.proCanalTexto)
             ' CInt(True) is -1 in Visual Basic, so the key holds -1 or 0, and both convert back to
             ' Boolean on read.
-            PrintLine(intVarAux, "Visible=" & CInt(Me.proVisible).ToString)
-            PrintLine(intVarAux, "")
+            PrintLine(intFichero, "Visible=" & CInt(Me.proVisible).ToString)
+            PrintLine(intFichero, "")
 
             ' Cerramos el fichero
-            FileClose(intVarAux)
+            FileClose(intFichero)
 
         Catch erError As Exception
-            FileClose(intVarAux)
+            FileClose(intFichero)
             '... Asignemos una nueva descripción al error
             clsError.subAnadeMensaje(erError)
         End Try
@@ -203,21 +203,21 @@ Public Class cntCanalSimple
     ''' </history>
     Private Sub cmdCanalPropiedades_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCanalPropiedades.Click
 
-        Dim objContadorDigitalPropiedades As New frmCanalSimplePropiedades
+        Dim frmPropiedades As New frmCanalSimplePropiedades
         Dim blnInterrupcionesActivas As Boolean
 
         '... Propiedades de la ventana de propiedades
-        objContadorDigitalPropiedades.Location = New Point(_clsPosicionControl.X - objContadorDigitalPropiedades.Width + (Me.Width / 2), _clsPosicionControl.Y)
+        frmPropiedades.Location = New Point(_clsPosicionControl.X - frmPropiedades.Width + (Me.Width / 2), _clsPosicionControl.Y)
 
         '... Fijamos los valores actuales
-        objContadorDigitalPropiedades.proColorCanal = Me.proColor
+        frmPropiedades.proColorCanal = Me.proColor
         ' The dialog starts from the current values. Visibility is not among them.
-        objContadorDigitalPropiedades.proFondoColor = Me.proFondoColor
-        objContadorDigitalPropiedades.proGrosor = Me.proGrosorLinea
-        objContadorDigitalPropiedades.proCanalTexto = Me.proCanalTexto
+        frmPropiedades.proFondoColor = Me.proFondoColor
+        frmPropiedades.proGrosor = Me.proGrosorLinea
+        frmPropiedades.proCanalTexto = Me.proCanalTexto
 
         '... Abrimos el formulario 
-        If objContadorDigitalPropiedades.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If frmPropiedades.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             '... Actualizamos los datos, desactivando los eventos de interrupción ( sólo enviamos interrupción por formato )
             blnInterrupcionesActivas = _blnInterrupcionesActivas
@@ -225,10 +225,10 @@ Public Class cntCanalSimple
             ' saved state is restored afterwards, and at most one gFormato event is raised for the
             ' whole dialog.
             _blnInterrupcionesActivas = False
-            Me.proColor = objContadorDigitalPropiedades.proColorCanal
-            Me.proFondoColor = objContadorDigitalPropiedades.proFondoColor
-            Me.proGrosorLinea = objContadorDigitalPropiedades.proGrosor
-            Me.proCanalTexto = objContadorDigitalPropiedades.proCanalTexto
+            Me.proColor = frmPropiedades.proColorCanal
+            Me.proFondoColor = frmPropiedades.proFondoColor
+            Me.proGrosorLinea = frmPropiedades.proGrosor
+            Me.proCanalTexto = frmPropiedades.proCanalTexto
             _blnInterrupcionesActivas = blnInterrupcionesActivas
 
             '... Enviamos interrupción
@@ -239,7 +239,7 @@ Public Class cntCanalSimple
             End If
 
         End If
-        objContadorDigitalPropiedades.Dispose()
+        frmPropiedades.Dispose()
 
     End Sub
 
@@ -439,7 +439,7 @@ Public Class cntCanalSimple
             If Value < 1 Then
                 ' Zero and negative values are raised to 1, which is also the starting value from
                 ' CONST_GROSOR_LINEA.
-                _shtCanalGrosorLinea = 1
+                _shtCanalGrosorLinea = CONST_GROSOR_LINEA
             Else
                 _shtCanalGrosorLinea = Value
             End If
