@@ -25,8 +25,8 @@ Partial Public Class cntTemporalPropiedades
         g10sg
         g25sg
         g50sg
-        gMaximo = 11
-        gMinimo = 0
+        gMaximo = g50sg
+        gMinimo = g10ms
     End Enum
     Public Enum enuInterrupcion
         gUnidades
@@ -84,15 +84,15 @@ Partial Public Class cntTemporalPropiedades
         cboTiempoUnidades.Items.Add("10")
         cboTiempoUnidades.Items.Add("15")
         cboTiempoUnidades.Items.Add("20")
-        ' Index 2 is "5" units. Setting it fires SelectedIndexChanged before the scale is set, so
+        ' Starts at "5" units. Setting it fires SelectedIndexChanged before the scale is set, so
         ' the label briefly shows 10 ms/div until the next line runs.
-        cboTiempoUnidades.SelectedIndex = 2
+        cboTiempoUnidades.SelectedIndex = enuUnidades.g5
         '------------------------------------------------------------------------------------------------------------------
         proTiempoDivisionEscala = enuEscala.g1sg
         '------------------------------------------------------------------------------------------------------------------
         _blnInterrupcionesActivas = False
     End Sub
-    Private Sub subTensionDivisionAjusta()
+    Private Sub subTiempoDivisionAjusta()
         ' Maps each scale to its label and its value in seconds per division. For example, g2_5sg
         ' gives 2.5 and g10ms gives 0.01.
         Select Case _enuTiempoDivisionEscala
@@ -220,7 +220,7 @@ Partial Public Class cntTemporalPropiedades
         ' below notifies the host.
         If _enuTiempoDivisionEscala <> enuEscala.gMaximo Then _enuTiempoDivisionEscala += 1
 
-        subTensionDivisionAjusta()
+        subTiempoDivisionAjusta()
         If _blnInterrupcionesActivas = True Then RaiseEvent evtPropiedadesModificadas(Me, enuInterrupcion.gEscala)
     End Sub
 
@@ -228,12 +228,12 @@ Partial Public Class cntTemporalPropiedades
         ' The lower limit is checked here as well, because the scale cannot go below gMinimo.
         If _enuTiempoDivisionEscala <> enuEscala.gMinimo Then _enuTiempoDivisionEscala -= 1
 
-        subTensionDivisionAjusta()
+        subTiempoDivisionAjusta()
         If _blnInterrupcionesActivas = True Then RaiseEvent evtPropiedadesModificadas(Me, enuInterrupcion.gEscala)
     End Sub
 
     Private Sub cboTiempoUnidades_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboTiempoUnidades.SelectedIndexChanged
-        subTensionDivisionAjusta()
+        subTiempoDivisionAjusta()
 
         If _blnInterrupcionesActivas = True Then RaiseEvent evtPropiedadesModificadas(Me, enuInterrupcion.gUnidades)
     End Sub
@@ -253,7 +253,7 @@ Partial Public Class cntTemporalPropiedades
         Set(ByVal Value As Boolean)
             'Activa todos los controles
             Me.cboTiempoUnidades.Enabled = Value
-            ' Both buttons are enabled even at a scale limit, until subTensionDivisionAjusta runs
+            ' Both buttons are enabled even at a scale limit, until subTiempoDivisionAjusta runs
             ' again.
             Me.cmdTiempoEscalaBaja.Enabled = Value
             Me.cmdTiempoEscalaSube.Enabled = Value
@@ -300,7 +300,7 @@ Partial Public Class cntTemporalPropiedades
             _enuTiempoDivisionEscala = value
 
             'En el caso de que se habilite la divisiones del tiempo fijamos la escala
-            subTensionDivisionAjusta()
+            subTiempoDivisionAjusta()
             'Notifica
             If _blnInterrupcionesActivas = True Then RaiseEvent evtPropiedadesModificadas(Me, enuInterrupcion.gEscala)
         End Set
@@ -341,19 +341,19 @@ Partial Public Class cntTemporalPropiedades
         Get
             ' With no selection (index -1), no case matches and the property returns 0.
             Select Case cboTiempoUnidades.SelectedIndex
-                Case 0
+                Case enuUnidades.g1
                     Return 1
-                Case 1
+                Case enuUnidades.g2
                     Return 2
-                Case 2
+                Case enuUnidades.g5
                     Return 5
-                Case 3
+                Case enuUnidades.g7
                     Return 7
-                Case 4
+                Case enuUnidades.g10
                     Return 10
-                Case 5
+                Case enuUnidades.g15
                     Return 15
-                Case 6
+                Case enuUnidades.g20
                     Return 20
             End Select
         End Get
