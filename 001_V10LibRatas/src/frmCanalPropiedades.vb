@@ -22,17 +22,16 @@ Public Class frmCanalPropiedades
         ' The items are added in order from 1, so proGrosor can map index to thickness by adding
         ' one.
         For intI = 1 To 8 Step 1
-            cboGrosor.Items.Add(CType(intI, Object))
+            cboGrosor.Items.Add(intI)
         Next 'intI
-        cboGrosor.SelectedIndex = 0
         cboGrosor.SelectedIndex = 0
 
         ' Each item id is the enum value as text, which SelectedIndexChanged turns back into a
         ' number with CInt.
         cntGenerador.Items.Clear()
-        cntGenerador.subAddItem(CStr(CInt(clsGeneradorFunciones.enuTipo.lineal)), "Lineal")
-        cntGenerador.subAddItem(CStr(CInt(clsGeneradorFunciones.enuTipo.radial)), "Radial")
-        cntGenerador.subAddItem(CStr(CInt(clsGeneradorFunciones.enuTipo.senoidal)), "Senoidal")
+        cntGenerador.subAddItem(CStr(CInt(clsGeneradorFunciones.enuTipo.gLineal)), "Lineal")
+        cntGenerador.subAddItem(CStr(CInt(clsGeneradorFunciones.enuTipo.gRadial)), "Radial")
+        cntGenerador.subAddItem(CStr(CInt(clsGeneradorFunciones.enuTipo.gSenoidal)), "Senoidal")
 
     End Sub
 
@@ -120,11 +119,11 @@ Public Class frmCanalPropiedades
             ' generator's proImagenes is passed on so the images survive the switch.
             If CInt(cntGenerador.strIdSelecionado) <> _clsGeneradorFunciones.proTipo Then
                 Select Case CInt(cntGenerador.strIdSelecionado)
-                    Case CInt(clsGeneradorFunciones.enuTipo.lineal)
+                    Case CInt(clsGeneradorFunciones.enuTipo.gLineal)
                         _clsGeneradorFunciones = New clsGeneradorFuncionesLineal(clsError, _clsGeneradorFunciones.proImagenes)
-                    Case CInt(clsGeneradorFunciones.enuTipo.radial)
+                    Case CInt(clsGeneradorFunciones.enuTipo.gRadial)
                         _clsGeneradorFunciones = New clsGeneradorFuncionesRadial(clsError, _clsGeneradorFunciones.proImagenes)
-                    Case CInt(clsGeneradorFunciones.enuTipo.senoidal)
+                    Case CInt(clsGeneradorFunciones.enuTipo.gSenoidal)
                         _clsGeneradorFunciones = New clsGeneradorFuncionesSenoidal(clsError, _clsGeneradorFunciones.proImagenes)
                 End Select
             End If
@@ -172,7 +171,7 @@ Public Class frmCanalPropiedades
     ''' </summary>
     Public Property proGrosor() As Integer
         Get
-            Return CInt(Me.cboGrosor.SelectedIndex) + 1
+            Return Me.cboGrosor.SelectedIndex + 1
         End Get
         Set(ByVal laValue As Integer)
             ' Valid thickness runs from 1 to 8; 0 clears the selection, and values outside 0 to 8

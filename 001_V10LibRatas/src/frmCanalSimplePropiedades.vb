@@ -16,7 +16,6 @@ Public Class frmCanalSimplePropiedades
         Next
         'Elegimos el grosor minimo
         cboGrosor.SelectedIndex = 0
-        cboGrosor.SelectedIndex = 0
 
     End Sub
 

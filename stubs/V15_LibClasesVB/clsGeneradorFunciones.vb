@@ -9,11 +9,8 @@ Public MustInherit Class clsGeneradorFunciones
 
     Public Enum enuTipo
         gLineal
-        lineal = gLineal
         gRadial
-        radial = gRadial
         gSenoidal
-        senoidal = gSenoidal
     End Enum
 
     ''' <summary>
