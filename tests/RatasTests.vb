@@ -248,12 +248,12 @@ Public Class RatasTests
         Assert.False(clsGrafico.proCursorActivo)
         Assert.False(frm.gbGrupoCursor.Visible)
         frm.rbZoomCanalFrecuencia.Checked = True
-        Assert.True(clsGrafico.proEjeZoomFijaId(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        Assert.True(clsGrafico.proEjeZoomFijaId(clsGrafico.enuGrupoEjes.Y, 1))
         Assert.Equal(Color.Blue.ToArgb(), clsGrafico.proZoomColorMarco.ToArgb())
 
         frm.rbGridCanalAmplitud.Checked = True
-        Assert.True(clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.gEjeY, 2))
-        Assert.False(clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.gEjeY, 0))
+        Assert.True(clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.Y, 2))
+        Assert.False(clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.Y, 0))
 
         frm.mnuViMoFondoClaro.PerformClick()
         Assert.Equal(Color.WhiteSmoke.ToArgb(), clsGrafico.proFondoColor.ToArgb())
@@ -270,11 +270,11 @@ Public Class RatasTests
                                           frmZoom.cntFrecuenciaMaximo.proCajaTexto = "100"
                                       End Sub, DialogResult.OK)
         frm.mnuViZoomManual.PerformClick()
-        Assert.Equal(10.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 1))
-        Assert.Equal(100.0F, clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        Assert.Equal(10.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Y, 1))
+        Assert.Equal(100.0F, clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Y, 1))
         frm.mnuViRestauraMaximosMinimos.PerformClick()
-        Assert.Equal(0.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 1))
-        Assert.Equal(200.0F, clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        Assert.Equal(0.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Y, 1))
+        Assert.Equal(200.0F, clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Y, 1))
 
         ' A minimum that is not below the maximum is refused, and the axis keeps its range.
         Dim blnRechazo As Boolean
@@ -282,19 +282,19 @@ Public Class RatasTests
         subResponde(Of frmError)(Sub(frmError) blnRechazo = True, DialogResult.OK)
         frm.mnuViZoomManual.PerformClick()
         Assert.True(blnRechazo)
-        Assert.Equal(0.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        Assert.Equal(0.0F, clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Y, 1))
     End Sub
 
     <Fact>
     Public Sub ControlesDeCanalYDeTiempoActuanSobreElGrafico()
         Dim frm As frmPrincipal = fntPrincipal()
         Dim clsGrafico As clsGrafico = fntCampo(Of clsGrafico)(frm, "_clsGrafico")
-        Assert.Equal(5, CInt(clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0)))
+        Assert.Equal(5, CInt(clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0)))
         frm.CntTemporalPropiedades1.cboTiempoUnidades.SelectedIndex = 5
-        Assert.Equal(15, CInt(clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0)))
+        Assert.Equal(15, CInt(clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0)))
         frm.cntCanalFrecuencia.proVisible = False
         Assert.False(clsGrafico.proTrazoVisible(1))
-        Assert.False(clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.gEjeY, 1))
+        Assert.False(clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Y, 1))
         frm.cntCanalAmplitud.proGrosorLinea = 3
         Assert.Equal(3, CInt(clsGrafico.proTrazoGrosor(2)))
     End Sub

@@ -19,7 +19,7 @@ Public Class frmAcercaDe
     PlataForma004.Text = CONST_PLATAFORMA004
     PlataForma005.Text = CONST_PLATAFORMA005
 
-    picLogotipo.Image = gclsImagenes.proImgImagen(enuImagenes.enuimgLogo)
+    picLogotipo.Image = gclsImagenes.proImgImagen(enuImagenes.Logotipo)
   End Sub
 
   Public Sub New()

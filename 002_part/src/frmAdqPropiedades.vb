@@ -63,7 +63,7 @@ Public Class frmAdqPropiedades
             ' For any other type the combo stays empty and no rate is selected.
             Select Case _enuTipo
 
-                Case clsDispositivo.enuTipo.CLASE_GRABACION
+                Case clsDispositivo.enuTipo.Grabacion
 
                     'Inicializamos la imagen del botón
                     Me.cmdPropiedadesDispositivo.Image = gclsImagenes.proIcoIcono16(clsImagenes.enuIconos16.ICO16_GRABACION).ToBitmap()
@@ -76,7 +76,7 @@ Public Class frmAdqPropiedades
 
                     '********************************************************************
 
-                Case clsDispositivo.enuTipo.CLASE_SERIE
+                Case clsDispositivo.enuTipo.Serie
 
                     'Inicializamos la imagen del botón
                     Me.cmdPropiedadesDispositivo.Image = gclsImagenes.proIcoIcono16(clsImagenes.enuIconos16.ICO16_PUERTO_SERIE).ToBitmap()
@@ -106,7 +106,7 @@ Public Class frmAdqPropiedades
 
                     '********************************************************************
 
-                Case clsDispositivo.enuTipo.CLASE_USB_DRV_PROPIETARIO
+                Case clsDispositivo.enuTipo.USBDRV
 
                     'Inicializamos la imagen del botón
                     Me.cmdPropiedadesDispositivo.Image = gclsImagenes.proIcoIcono16(clsImagenes.enuIconos16.ICO16_USB_DRV_PROPIETARIO).ToBitmap()
@@ -150,7 +150,7 @@ Public Class frmAdqPropiedades
         With Me
             Select Case _enuTipo
 
-                Case clsDispositivo.enuTipo.CLASE_GRABACION
+                Case clsDispositivo.enuTipo.Grabacion
                     ' The recording rate may change in the properties window, so the single combo
                     ' entry is rebuilt afterwards.
                     _clsDispositivoGrabacion.subPropiedades(clsDispositivo.enuPropiedadesPermisos.PERMISOS_TOTALES)
@@ -166,12 +166,12 @@ Public Class frmAdqPropiedades
 
                     '********************************************************************
 
-                Case clsDispositivo.enuTipo.CLASE_SERIE
+                Case clsDispositivo.enuTipo.Serie
                     _clsDispositivoSerie.subPropiedades(clsDispositivo.enuPropiedadesPermisos.PERMISOS_RESTRINGIDOS)
 
                     '********************************************************************
 
-                Case clsDispositivo.enuTipo.CLASE_USB_DRV_PROPIETARIO
+                Case clsDispositivo.enuTipo.USBDRV
                     _clsDispositivoUSBDRV.subPropiedades(clsDispositivo.enuPropiedadesPermisos.PERMISOS_RESTRINGIDOS)
 
                     '********************************************************************
@@ -200,7 +200,7 @@ Public Class frmAdqPropiedades
         With Me
             Select Case _enuTipo
 
-                Case clsDispositivo.enuTipo.CLASE_GRABACION
+                Case clsDispositivo.enuTipo.Grabacion
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoGrabacion.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1 Then
                         .txtMuestrasMaximas.Text = (_clsDispositivoGrabacion.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If
@@ -208,7 +208,7 @@ Public Class frmAdqPropiedades
 
                     '********************************************************************
 
-                Case clsDispositivo.enuTipo.CLASE_SERIE
+                Case clsDispositivo.enuTipo.Serie
                     ' Writes the selected rate back into the serial device. The largest listed
                     ' value, 1000, fits in a Short.
                     _clsDispositivoSerie.proInstMuestrasMaximas = CShort(CInt(Me.cboMuestras.Text.Substring(1, 5)))
@@ -219,7 +219,7 @@ Public Class frmAdqPropiedades
 
                     '********************************************************************
 
-                Case clsDispositivo.enuTipo.CLASE_USB_DRV_PROPIETARIO
+                Case clsDispositivo.enuTipo.USBDRV
                     _clsDispositivoUSBDRV.proInstMuestrasMaximas = CShort(CInt(Me.cboMuestras.Text.Substring(1, 5)))
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1 Then
                         .txtMuestrasMaximas.Text = (_clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
@@ -256,21 +256,21 @@ Public Class frmAdqPropiedades
         With Me
             Select Case _enuTipo
 
-                Case clsDispositivo.enuTipo.CLASE_GRABACION
+                Case clsDispositivo.enuTipo.Grabacion
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoGrabacion.proInstMuestrasMaximas * _shtNumeroUnidades * _dblEscalaTemporal - 1 Then
                         .txtMuestrasMaximas.Text = (_clsDispositivoGrabacion.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If
 
                     '********************************************************************
 
-                Case clsDispositivo.enuTipo.CLASE_SERIE
+                Case clsDispositivo.enuTipo.Serie
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoSerie.proInstMuestrasMaximas * _shtNumeroUnidades * _dblEscalaTemporal - 1 Then
                         .txtMuestrasMaximas.Text = (_clsDispositivoSerie.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If
 
                     '********************************************************************
 
-                Case clsDispositivo.enuTipo.CLASE_USB_DRV_PROPIETARIO
+                Case clsDispositivo.enuTipo.USBDRV
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoUSBDRV.proInstMuestrasMaximas * _shtNumeroUnidades * _dblEscalaTemporal - 1 Then
                         .txtMuestrasMaximas.Text = (_clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If
@@ -313,7 +313,7 @@ Public Class frmAdqPropiedades
             With Me
                 Select Case _enuTipo
 
-                    Case clsDispositivo.enuTipo.CLASE_GRABACION
+                    Case clsDispositivo.enuTipo.Grabacion
 
                         '********************************************************************
 
@@ -321,7 +321,7 @@ Public Class frmAdqPropiedades
 
                         '********************************************************************
 
-                    Case clsDispositivo.enuTipo.CLASE_SERIE
+                    Case clsDispositivo.enuTipo.Serie
 
                         '********************************************************************
 
@@ -329,7 +329,7 @@ Public Class frmAdqPropiedades
 
                         '********************************************************************
 
-                    Case clsDispositivo.enuTipo.CLASE_USB_DRV_PROPIETARIO
+                    Case clsDispositivo.enuTipo.USBDRV
 
                         '********************************************************************
 
@@ -357,7 +357,7 @@ Public Class frmAdqPropiedades
             With Me
                 Select Case _enuTipo
 
-                    Case clsDispositivo.enuTipo.CLASE_GRABACION
+                    Case clsDispositivo.enuTipo.Grabacion
 
                         '********************************************************************
 
@@ -365,7 +365,7 @@ Public Class frmAdqPropiedades
 
                         '********************************************************************
 
-                    Case clsDispositivo.enuTipo.CLASE_SERIE
+                    Case clsDispositivo.enuTipo.Serie
 
                         '********************************************************************
 
@@ -373,7 +373,7 @@ Public Class frmAdqPropiedades
 
                         '********************************************************************
 
-                    Case clsDispositivo.enuTipo.CLASE_USB_DRV_PROPIETARIO
+                    Case clsDispositivo.enuTipo.USBDRV
 
                         '********************************************************************
 

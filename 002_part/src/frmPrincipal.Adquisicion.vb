@@ -31,7 +31,7 @@ Partial Public Class frmPrincipal
     Private Sub subInvocacionDespuesConstructor(ByRef clsError As clsError)
 
         'Nivel de log de la aplicación.
-        _enuNivelLog = enuNivelLog.Produccion
+        _enuNivelLog = enuNivelLog.Sin
 
         'Aplicamos la lista de imagenes a las barras
         tlbBarraHerramientas.ImageList = gclsImagenes.proListaImagenes16
@@ -462,10 +462,10 @@ Partial Public Class frmPrincipal
 
 
         'Si estamos en modo test, aparece un número al lado del estado de forma permanente.
-        If _enuNivelLog <> enuNivelLog.Produccion Then
+        If _enuNivelLog <> enuNivelLog.Sin Then
             'Creamos el mensaje sobre el motor actual.
             tsslMensajes.Text = "Modo Test"
-            ' This is only written when the log level is not Produccion. Nothing in this routine
+            ' This is only written when the log level is not Sin. Nothing in this routine
             ' clears it afterwards.
             tsslMensajes.ImageIndex = gclsImagenes.enuIconos16.ImgCuadro
         End If
@@ -489,7 +489,7 @@ Partial Public Class frmPrincipal
         If _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas <> 0 Then
 
             'Hay límite de velocidad superior. El valor puede ser superior, entonces hay que corregirlos.
-            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0) >= _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor) _
+            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0) >= _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor) _
                Or _intVisualizaMuestrasVisibles < 1 Then
 
                 ' Let L be proInstMuestrasMaximas, T be proTiempoDivisionValor and U be the number
@@ -497,13 +497,13 @@ Partial Public Class frmPrincipal
                 ' example, L = 1000, T = 0.01 and U = 10 give 10 samples per division. A requested
                 ' N of 150 (15 per division) is then cut to 99. The minus one keeps N/U just below
                 ' L*T, so the divisor in the next step is 1/U rather than zero.
-                _intVisualizaMuestrasVisibles = CInt(_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0) * Me.CntTemporalPropiedades1.proTiempoDivisionValor - 1)
+                _intVisualizaMuestrasVisibles = CInt(_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0) * Me.CntTemporalPropiedades1.proTiempoDivisionValor - 1)
 
             End If
 
             'Calculamos el intervalo de desacarte óptimo para visualizar. la mayor parte del tiempo, hay que mostrar menor número de datos que tenemos.
             'El frecuencia de descarte está calculada como: 10000*(1/(L-N/U))
-            _intVisualizaDistanciaEntreDescartes = CInt(10000 * (1 / (_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor - _intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0))))
+            _intVisualizaDistanciaEntreDescartes = CInt(10000 * (1 / (_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor - _intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0))))
             ' The discard interval is 10000 / (L*T - N/U), rounded by CInt. With the numbers above
             ' this is 10000 / (10 - 9.9) = 100000, which is 10000*U whenever the cap was applied.
             ' A very small difference can overflow Int32. The countdown to
@@ -523,10 +523,10 @@ Partial Public Class frmPrincipal
         _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CInt(_intVisualizaMuestrasVisibles * 1.2500000000000002)
 
         'Situamos las unidades visibles al mismo limite.
-        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal) = 0
+        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X) = 0
         ' The time axis is reset to run from 0 to the configured number of units before the buffer
         ' is initialised.
-        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Temporal) = CSng(Me.CntTemporalPropiedades1.proTiempoNumeroUnidadesValor)
+        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X) = CSng(Me.CntTemporalPropiedades1.proTiempoNumeroUnidadesValor)
 
 
         'Inicializamos la variable que indica cuandos punto han sido visualizados
@@ -591,18 +591,18 @@ Partial Public Class frmPrincipal
         If _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas <> 0 Then
 
             'Hay límite de velocidad superior. El valor puede ser superior, entonces hay que corregirlos.
-            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0) >= _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor) _
+            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0) >= _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor) _
                Or _intVisualizaMuestrasVisibles < 1 Then
 
                 ' This is the same sample limit and discard arithmetic as in subAdqInicia. Any
                 ' change must be made in both routines.
-                _intVisualizaMuestrasVisibles = CInt(_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0) * Me.CntTemporalPropiedades1.proTiempoDivisionValor - 1)
+                _intVisualizaMuestrasVisibles = CInt(_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0) * Me.CntTemporalPropiedades1.proTiempoDivisionValor - 1)
 
             End If
 
             'Calculamos el intervalo de desacarte óptimo para visualizar. la mayor parte del tiempo, hay que mostrar menor número de datos que tenemos.
             'El frecuencia de descarte está calculada como: 10000*(1/(L-N/U))
-            _intVisualizaDistanciaEntreDescartes = CInt(10000 * (1 / (_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor - _intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0))))
+            _intVisualizaDistanciaEntreDescartes = CInt(10000 * (1 / (_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * Me.CntTemporalPropiedades1.proTiempoDivisionValor - _intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0))))
             _intVisualizaProximoDescarte = _intVisualizaDistanciaEntreDescartes
 
             'Calculamos el intervalo de tiempo entre muestras para evaluar si tenemos suficientes datos.
@@ -617,8 +617,8 @@ Partial Public Class frmPrincipal
 
 
         'Situamos las unidades visibles al mismo limite.
-        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal) = 0
-        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Temporal) = CSng(Me.CntTemporalPropiedades1.proTiempoNumeroUnidadesValor)
+        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X) = 0
+        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X) = CSng(Me.CntTemporalPropiedades1.proTiempoNumeroUnidadesValor)
 
 
         'Inicializamos la variable que indica cuandos punto han sido visualizados
@@ -718,7 +718,7 @@ Partial Public Class frmPrincipal
 
         'Los primeros diferentes a los declarables.
         With frmAdqPropiedades
-            .proNumeroUnidades = _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Temporal, 0)
+            .proNumeroUnidades = _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0)
             .proEscalaTemporal = Me.CntTemporalPropiedades1.proTiempoDivisionValor
             ' The dialog starts from the current visible sample count. That count is read back
             ' after ShowDialog without checking its result, so the dialog's value is taken however

@@ -11,7 +11,7 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Private Sub subAdqCambiaDispositivo(ByVal enuDispositivo As clsDispositivo.enuTipo)
         Select Case enuDispositivo
-            Case clsDispositivo.enuTipo.Grabado
+            Case clsDispositivo.enuTipo.Grabacion
                 mnuAdqDispositivoSerie.Image = Nothing
                 mnuAdqDispositivoUSBDRV.Image = Nothing
                 mnuAdqDispositivoGrabacion.Image = gclsImagenes.proImgIcono16(clsImagenes.enuIconos16.pluginPdt)
@@ -161,7 +161,7 @@ Partial Public Class frmPrincipal
                 Case cntTemporalPropiedades.enuInterrupcion.gUnidades
 
                     'Cambiamos el numero de unidades del nuevo control y limpia el buffer del grafico
-                    _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Inferior, 0) = CntTemporalPropiedades1.proTiempoNumeroUnidadesValor
+                    _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0) = CntTemporalPropiedades1.proTiempoNumeroUnidadesValor
                     ' The bottom axis unit count has just changed, so the buffered samples are
                     ' cleared before the repaint and not drawn against the new time axis.
                     _clsGrafico.subBufferInicializa(udtError)
@@ -172,7 +172,7 @@ Partial Public Class frmPrincipal
                 Case cntTemporalPropiedades.enuInterrupcion.gEscala
                     'Modificamos el formato, borramos el buffer del grafico, los datos
 
-                    _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.Inferior, 0) = CntTemporalPropiedades1.proTiempoNumeroUnidadesValor
+                    _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0) = CntTemporalPropiedades1.proTiempoNumeroUnidadesValor
                     _clsGrafico.subBufferInicializa(udtError)
                     _clsGrafico.subPintaActualiza(udtError)
             End Select
@@ -207,10 +207,10 @@ Partial Public Class frmPrincipal
                     _clsGrafico.proTrazoVisible(.proId) = .proVisible
                     _clsGrafico.proTrazoColor(.proId) = .proColor
 
-                    _clsGrafico.proEjeTitulo(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proCanalTexto
-                    _clsGrafico.proEjeTituloColor(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proColor
-                    _clsGrafico.proEjeEscalaColor(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proColor
-                    _clsGrafico.proEjeEscalaColorTexto(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proColor
+                    _clsGrafico.proEjeTitulo(clsGrafico.enuGrupoEjes.Y, .proId) = .proCanalTexto
+                    _clsGrafico.proEjeTituloColor(clsGrafico.enuGrupoEjes.Y, .proId) = .proColor
+                    _clsGrafico.proEjeEscalaColor(clsGrafico.enuGrupoEjes.Y, .proId) = .proColor
+                    _clsGrafico.proEjeEscalaColorTexto(clsGrafico.enuGrupoEjes.Y, .proId) = .proColor
                     _clsGrafico.subPintaActualiza(udtError)
 
                     rbGridCanalFuerza.Text = .proCanalTexto
@@ -251,10 +251,10 @@ Partial Public Class frmPrincipal
                     _clsGrafico.proTrazoVisible(.proId) = .proVisible
                     _clsGrafico.proTrazoColor(.proId) = .proColor
 
-                    _clsGrafico.proEjeTitulo(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proCanalTexto
-                    _clsGrafico.proEjeTituloColor(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proColor
-                    _clsGrafico.proEjeEscalaColor(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proColor
-                    _clsGrafico.proEjeEscalaColorTexto(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proColor
+                    _clsGrafico.proEjeTitulo(clsGrafico.enuGrupoEjes.Y, .proId) = .proCanalTexto
+                    _clsGrafico.proEjeTituloColor(clsGrafico.enuGrupoEjes.Y, .proId) = .proColor
+                    _clsGrafico.proEjeEscalaColor(clsGrafico.enuGrupoEjes.Y, .proId) = .proColor
+                    _clsGrafico.proEjeEscalaColorTexto(clsGrafico.enuGrupoEjes.Y, .proId) = .proColor
                     _clsGrafico.subPintaActualiza(udtError)
 
                     rbGridCanalFrecuencia.Text = .proCanalTexto
@@ -265,7 +265,7 @@ Partial Public Class frmPrincipal
                 Case cntCanal.enuInterrupcion.gVisible
                     'Modificamos la visibilidad del eje y trazo frecuencia
                     _clsGrafico.proTrazoVisible(.proId) = .proVisible
-                    _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proVisible
+                    _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Y, .proId) = .proVisible
                     _clsGrafico.subPintaActualiza(udtError)
 
             End Select
@@ -312,10 +312,10 @@ Partial Public Class frmPrincipal
                     _clsGrafico.proTrazoVisible(.proId) = .proVisible
                     _clsGrafico.proTrazoColor(.proId) = .proColor
 
-                    _clsGrafico.proEjeTitulo(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proCanalTexto
-                    _clsGrafico.proEjeTituloColor(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proColor
-                    _clsGrafico.proEjeEscalaColor(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proColor
-                    _clsGrafico.proEjeEscalaColorTexto(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proColor
+                    _clsGrafico.proEjeTitulo(clsGrafico.enuGrupoEjes.Y, .proId) = .proCanalTexto
+                    _clsGrafico.proEjeTituloColor(clsGrafico.enuGrupoEjes.Y, .proId) = .proColor
+                    _clsGrafico.proEjeEscalaColor(clsGrafico.enuGrupoEjes.Y, .proId) = .proColor
+                    _clsGrafico.proEjeEscalaColorTexto(clsGrafico.enuGrupoEjes.Y, .proId) = .proColor
                     _clsGrafico.subPintaActualiza(udtError)
 
                     rbGridCanalAmplitud.Text = .proCanalTexto
@@ -326,7 +326,7 @@ Partial Public Class frmPrincipal
                 Case cntCanal.enuInterrupcion.gVisible
                     'Modificamos la visibilidad del eje y trazo amplitud
                     _clsGrafico.proTrazoVisible(.proId) = .proVisible
-                    _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Izquierdo, .proId) = .proVisible
+                    _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Y, .proId) = .proVisible
                     _clsGrafico.subPintaActualiza(udtError)
 
             End Select

@@ -100,10 +100,10 @@ Partial Public Class frmPrincipal
             cntCanalFrecuencia.subIniciaGenerador()
 
 
-            ' A recording file is opened only in the Adquisicion state. The name pattern is
+            ' A recording file is opened only in the Grabando state. The name pattern is
             ' YYYY_MM_DD_hh_mm_ss_BufferMotor.BUF, so two starts within one second get the same
             ' name.
-            If _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.Adquisicion Then
+            If _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.Grabando Then
                 With _clsAdquisicion.proDispositivoUSBDRV
                     .proInstGrabacionFichero = gstrDirectorioDatos & "\GrabacionesBuffer\" _
                         & Date.Now.Date.Year.ToString("0000") & "_" _
@@ -266,7 +266,7 @@ Partial Public Class frmPrincipal
             Exit Sub
         End If
         _clsAdquisicion.proDispositivoSerie.proInstEscalaTemporal = enuEscalaTemporal.Milisegundos
-        If _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.Adquisicion Then
+        If _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.Grabando Then
             With _clsAdquisicion.proDispositivoSerie
                 .proInstGrabacionFichero = gstrDirectorioDatos & "\GrabacionesBuffer\" _
                         & Date.Now.Date.Year.ToString("0000") & "_" _
@@ -374,8 +374,8 @@ Partial Public Class frmPrincipal
         ' The fast buffer holds 1.25 times the visible samples. For example, 1000 visible gives
         ' 1250.
         _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CDbl(_intVisualizaMuestrasVisibles) * 1.25
-        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0) + 1
-        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Temporal, 0) = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Temporal, 0) + 1
+        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) + 1
+        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) + 1
         _clsGrafico.subPintaActualiza(clsError)
 
         subGrabacionManualColocaMarco(clsError)
@@ -390,8 +390,8 @@ Partial Public Class frmPrincipal
         _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoIncio + _sngGrabacionManualMarcoTamano
 
         _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CDbl(_intVisualizaMuestrasVisibles) * 1.25
-        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0) + _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
-        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Temporal, 0) = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Temporal, 0) + _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
+        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) + _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
+        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) + _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
         _clsGrafico.subPintaActualiza(clsError)
 
         subGrabacionManualColocaMarco(clsError)
@@ -412,8 +412,8 @@ Partial Public Class frmPrincipal
 
         _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CDbl(_intVisualizaMuestrasVisibles) * 1.25
 
-        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Temporal, 0) - 1
-        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Temporal, 0) = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Temporal, 0) - 1
+        _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) - 1
+        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) - 1
         _clsGrafico.subPintaActualiza(clsError)
 
         subGrabacionManualColocaMarco(clsError)

@@ -22,8 +22,8 @@ Partial Public Class frmPrincipal
             _clsGrafico.proBufferDimamicoRapidoTotalMuestras = _intVisualizaMuestrasVisibles * 1.2500000000000002
             ' Both ends of the X axis shift by the same amount, so the span shown stays the same
             ' width.
-            _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeX, 0) -= _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
-            _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.gEjeX, 0) -= _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
+            _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) -= _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
+            _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) -= _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
             _clsGrafico.subPintaActualiza(clsError)
             ' The frame is read again from its new start, so the chart shows only that window.
             Call subGrabacionManualColocaMarco(clsError)
@@ -63,16 +63,16 @@ Partial Public Class frmPrincipal
         If _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas Then
             ' Visible samples per X unit must stay below what the device can deliver per unit. When
             ' they do not, the visible count is lowered to just under that limit.
-            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.gEjeX, 0)) >= _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * CntTemporalPropiedades1.proTiempoDivisionValor Then
+            If (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0)) >= _clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * CntTemporalPropiedades1.proTiempoDivisionValor Then
                 ' The minus one keeps the capped count just below the limit, so the difference
                 ' divided by on the next line stays above zero. Example: maximum 1000, division
                 ' 0.5 and 10 units gives 4999, which is 499.9 per unit against 500.
-                _intVisualizaMuestrasVisibles = CInt(_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.gEjeX, 0) * CntTemporalPropiedades1.proTiempoDivisionValor - 1)
+                _intVisualizaMuestrasVisibles = CInt(_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0) * CntTemporalPropiedades1.proTiempoDivisionValor - 1)
             End If
             ' Gap between samples to drop, in 1/10000 of a time unit, from how many samples per
             ' unit the device delivers beyond what is shown. Example: 500 delivered and 400
             ' visible per unit gives 10000 / 100 = 100.
-            _intVisualizaDistanciaEntreDescartes = CInt(10000 * (1 / ((_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * CntTemporalPropiedades1.proTiempoDivisionValor) - (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.gEjeX, 0)))))
+            _intVisualizaDistanciaEntreDescartes = CInt(10000 * (1 / ((_clsAdquisicion.proDispositivoActual.proInstMuestrasMaximas * CntTemporalPropiedades1.proTiempoDivisionValor) - (_intVisualizaMuestrasVisibles / _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0)))))
             _intVisualizaProximoDescarte = _intVisualizaDistanciaEntreDescartes
             ' Gap between two delivered samples, in the same 1/10000 units. Example: 1000 * 0.5 =
             ' 500 per unit gives 10000 / 500 = 20.
@@ -85,7 +85,7 @@ Partial Public Class frmPrincipal
             _clsAdquisicion.proDispositivoGrabacion.subInstProximoDato(clsError)
             If clsError.proHayErrores Then Exit Do
 
-            If _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.gCerrandoAdquisicion Then Exit Do
+            If _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.Finaliza Then Exit Do
             udtBufferActual = _clsAdquisicion.proDispositivoGrabacion.proDatoBuffer
             ' Stored time is divided by the scale to get the same time units as the frame bounds.
             dblDibujaTiempoActual = udtBufferActual.intTiempo / _clsAdquisicion.proDispositivoGrabacion.intInstRetardoEscala
@@ -135,7 +135,7 @@ Partial Public Class frmPrincipal
             Else
                 ' Frame size covers every division on the X axis. Example: division 0.5 and 10
                 ' units give 5.
-                _sngGrabacionManualMarcoTamano = CntTemporalPropiedades1.proTiempoDivisionValor * _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.gEjeX, 0)
+                _sngGrabacionManualMarcoTamano = CntTemporalPropiedades1.proTiempoDivisionValor * _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0)
                 _sngGrabacionManualMarcoIncio = 0
                 _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoTamano
 
@@ -157,7 +157,7 @@ Partial Public Class frmPrincipal
                 tsslAdquisicionMuestrasReales.Text = _intGrabacionMuestrasUnidad.ToString & " M/" & _clsAdquisicion.proEscalaTemporalAcronimoActual
                 ' Only manual mode draws the first frame straight away. Continuous mode draws as
                 ' each sample event arrives.
-                If _clsAdquisicion.proDispositivoGrabacion.proModoEjecucion = clsDispositivoGrabacion.enuModoEjecucion.gManual Then
+                If _clsAdquisicion.proDispositivoGrabacion.proModoEjecucion = clsDispositivoGrabacion.enuModoEjecucion.Demanda Then
                     Call subGrabacionManualColocaMarco(clsError)
                 End If
                 ' Any error so far, from starting the device or from drawing the first frame,
@@ -178,7 +178,7 @@ Partial Public Class frmPrincipal
     '-----------------------------------------------------------------------------------------------------------------------------------------
     Private Sub evtGrabacionInstProximoDato(ByVal sender As Object, ByVal e As EventArgs, ByVal clsError As clsError, ByVal udtBuffer As clsAdquisicion.udtDatoBuffer)
         ' Samples arriving after an error or while the acquisition is closing are ignored.
-        If clsError.proHayErrores Or _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.gCerrandoAdquisicion Then Exit Sub
+        If clsError.proHayErrores Or _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.Finaliza Then Exit Sub
         ' At end of file the device is stopped, and this sample is not drawn.
         If _clsAdquisicion.proDispositivoGrabacion.proEstado = clsRecorreBuffer.enuEstadoLectura.gEOF Then
             Call subGrabacionInstParaAdq(clsError)
@@ -292,7 +292,7 @@ Partial Public Class frmPrincipal
         If _clsGrafico Is Nothing Then Exit Sub
         ' Y axis index 0 is force, 1 is frequency and 2 is amplitude, the same order the manual
         ' zoom dialog uses.
-        _clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.gEjeY, 0) = rbGridCanalFuerza.Checked
+        _clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.Y, 0) = rbGridCanalFuerza.Checked
         _clsGrafico.subPintaActualiza(clsError)
         If clsError.proHayErrores Then
             With New frmError
@@ -307,7 +307,7 @@ Partial Public Class frmPrincipal
         Dim clsError As New clsError
 
         If _clsGrafico Is Nothing Then Exit Sub
-        _clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.gEjeY, 1) = rbGridCanalFrecuencia.Checked
+        _clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.Y, 1) = rbGridCanalFrecuencia.Checked
         _clsGrafico.subPintaActualiza(clsError)
         If clsError.proHayErrores Then
             With New frmError
@@ -322,7 +322,7 @@ Partial Public Class frmPrincipal
         Dim clsError As New clsError
 
         If _clsGrafico Is Nothing Then Exit Sub
-        _clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.gEjeY, 2) = rbGridCanalAmplitud.Checked
+        _clsGrafico.proEjeGridFijaId(clsGrafico.enuGrupoEjes.Y, 2) = rbGridCanalAmplitud.Checked
         _clsGrafico.subPintaActualiza(clsError)
         If clsError.proHayErrores Then
             With New frmError
@@ -337,7 +337,7 @@ Partial Public Class frmPrincipal
         Dim clsError As New clsError
 
         If _clsGrafico Is Nothing Then Exit Sub
-        _clsGrafico.proEjeCursorFijaId(clsGrafico.enuGrupoEjes.gEjeY, 0) = rbCursorCanalFuerza.Checked
+        _clsGrafico.proEjeCursorFijaId(clsGrafico.enuGrupoEjes.Y, 0) = rbCursorCanalFuerza.Checked
         ' The cursor takes the colour of the channel's radio button.
         _clsGrafico.proCursorColor = rbCursorCanalFuerza.ForeColor
         If clsError.proHayErrores Then
@@ -353,7 +353,7 @@ Partial Public Class frmPrincipal
         Dim clsError As New clsError
 
         If _clsGrafico Is Nothing Then Exit Sub
-        _clsGrafico.proEjeCursorFijaId(clsGrafico.enuGrupoEjes.gEjeY, 1) = rbCursorCanalFrecuencia.Checked
+        _clsGrafico.proEjeCursorFijaId(clsGrafico.enuGrupoEjes.Y, 1) = rbCursorCanalFrecuencia.Checked
         _clsGrafico.proCursorColor = rbCursorCanalFrecuencia.ForeColor
         If clsError.proHayErrores Then
             With New frmError
@@ -368,7 +368,7 @@ Partial Public Class frmPrincipal
         Dim clsError As New clsError
 
         If _clsGrafico Is Nothing Then Exit Sub
-        _clsGrafico.proEjeCursorFijaId(clsGrafico.enuGrupoEjes.gEjeY, 2) = rbCursorCanalAmplitud.Checked
+        _clsGrafico.proEjeCursorFijaId(clsGrafico.enuGrupoEjes.Y, 2) = rbCursorCanalAmplitud.Checked
         _clsGrafico.proCursorColor = rbCursorCanalAmplitud.ForeColor 'Asignamos el color del canal
         If clsError.proHayErrores Then
             With New frmError
@@ -385,7 +385,7 @@ Partial Public Class frmPrincipal
         If _clsGrafico Is Nothing Then Exit Sub
         ' Zoom is tied to this Y axis. The cursor takes the button colour and the zoom frame takes
         ' the trace colour of the same index.
-        _clsGrafico.proEjeZoomFijaId(clsGrafico.enuGrupoEjes.gEjeY, 0) = rbZoomCanalFuerza.Checked
+        _clsGrafico.proEjeZoomFijaId(clsGrafico.enuGrupoEjes.Y, 0) = rbZoomCanalFuerza.Checked
         _clsGrafico.proCursorColor = rbZoomCanalFuerza.ForeColor
         _clsGrafico.proZoomColorMarco = _clsGrafico.proTrazoColor(0)
         If clsError.proHayErrores Then
@@ -401,7 +401,7 @@ Partial Public Class frmPrincipal
         Dim clsError As New clsError
 
         If _clsGrafico Is Nothing Then Exit Sub
-        _clsGrafico.proEjeZoomFijaId(clsGrafico.enuGrupoEjes.gEjeY, 1) = rbZoomCanalFrecuencia.Checked
+        _clsGrafico.proEjeZoomFijaId(clsGrafico.enuGrupoEjes.Y, 1) = rbZoomCanalFrecuencia.Checked
         _clsGrafico.proCursorColor = rbZoomCanalFrecuencia.ForeColor
         _clsGrafico.proZoomColorMarco = _clsGrafico.proTrazoColor(1)
         If clsError.proHayErrores Then
@@ -417,7 +417,7 @@ Partial Public Class frmPrincipal
         Dim clsError As New clsError
 
         If _clsGrafico Is Nothing Then Exit Sub
-        _clsGrafico.proEjeZoomFijaId(clsGrafico.enuGrupoEjes.gEjeY, 2) = rbZoomCanalAmplitud.Checked
+        _clsGrafico.proEjeZoomFijaId(clsGrafico.enuGrupoEjes.Y, 2) = rbZoomCanalAmplitud.Checked
         _clsGrafico.proCursorColor = rbZoomCanalAmplitud.ForeColor
         _clsGrafico.proZoomColorMarco = _clsGrafico.proTrazoColor(2)
         If clsError.proHayErrores Then
@@ -515,19 +515,19 @@ Partial Public Class frmPrincipal
     'Leer datos de un dispositivo serie
     '-----------------------------------------------------------------------------------------------------------------------------------------
     Private Sub mnuAdqDispositivoSerie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdqDispositivoSerie.Click
-        Call subAdqCambiaDispositivo(clsDispositivo.enuTipo.gInstrumentacionSerie)
+        Call subAdqCambiaDispositivo(clsDispositivo.enuTipo.Serie)
     End Sub
 
     'Leer datos de un dispositivo USB
     '-----------------------------------------------------------------------------------------------------------------------------------------
     Private Sub mnuAdqDispositivoUSBDRV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdqDispositivoUSBDRV.Click
-        Call subAdqCambiaDispositivo(clsDispositivo.enuTipo.gInstrumentacionUSBDRV)
+        Call subAdqCambiaDispositivo(clsDispositivo.enuTipo.USBDRV)
     End Sub
 
     'Leer datos de una grabación
     '-----------------------------------------------------------------------------------------------------------------------------------------
     Private Sub mnuAdqDispositivoGrabacion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAdqDispositivoGrabacion.Click
-        Call subAdqCambiaDispositivo(clsDispositivo.enuTipo.gInstrumentacionGrabacion)
+        Call subAdqCambiaDispositivo(clsDispositivo.enuTipo.Grabacion)
     End Sub
 
     'Ejecuta solo con el dispositivo Grabación, todos los test que existen
@@ -642,27 +642,27 @@ Partial Public Class frmPrincipal
 
         With _frmZoomManual
             ' The dialog opens with each axis's current visibility and range.
-            .proFuerzaActivo = _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.gEjeY, 0)
-            .proFuerzaMinimo = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 0)
-            .proFuerzaMaximo = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.gEjeY, 0)
+            .proFuerzaActivo = _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Y, 0)
+            .proFuerzaMinimo = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Y, 0)
+            .proFuerzaMaximo = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Y, 0)
 
-            .proFrecuenciaActivo = _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.gEjeY, 1)
-            .proFrecuenciaMinimo = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 1)
-            .proFrecuenciaMaximo = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.gEjeY, 1)
+            .proFrecuenciaActivo = _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Y, 1)
+            .proFrecuenciaMinimo = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Y, 1)
+            .proFrecuenciaMaximo = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Y, 1)
 
-            .proAmplitudActivo = _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.gEjeY, 2)
-            .proAmplitudMinimo = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.gEjeY, 2)
-            .proAmplitudMaximo = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.gEjeY, 2)
+            .proAmplitudActivo = _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Y, 2)
+            .proAmplitudMinimo = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Y, 2)
+            .proAmplitudMaximo = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.Y, 2)
 
             ' On OK, all three Y axes are set from the dialog even if only one changed. The chart
             ' is then repainted once.
             If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 'La variable de control se realiza dentro del programa a ampliar
-                Call _clsGrafico.subEjeAjuste(clsError, clsGrafico.enuGrupoEjes.gEjeY, 0, .proFuerzaMinimo, .proFuerzaMaximo)
+                Call _clsGrafico.subEjeAjuste(clsError, clsGrafico.enuGrupoEjes.Y, 0, .proFuerzaMinimo, .proFuerzaMaximo)
                 ' Errors from each adjustment collect in the same error object and are shown
                 ' together below.
-                Call _clsGrafico.subEjeAjuste(clsError, clsGrafico.enuGrupoEjes.gEjeY, 1, .proFrecuenciaMinimo, .proFrecuenciaMaximo)
-                Call _clsGrafico.subEjeAjuste(clsError, clsGrafico.enuGrupoEjes.gEjeY, 2, .proAmplitudMinimo, .proAmplitudMaximo)
+                Call _clsGrafico.subEjeAjuste(clsError, clsGrafico.enuGrupoEjes.Y, 1, .proFrecuenciaMinimo, .proFrecuenciaMaximo)
+                Call _clsGrafico.subEjeAjuste(clsError, clsGrafico.enuGrupoEjes.Y, 2, .proAmplitudMinimo, .proAmplitudMaximo)
                 Call _clsGrafico.subPintaActualiza(clsError)
             End If
 

@@ -269,7 +269,7 @@ Partial Public Class frmPrincipal
         Select Case _clsAdquisicion.proDispositivoActual.proTipo
             Case clsDispositivo.enuTipo.Serie
                 intMuestrasUnidad = _intSerieMuestrasUnidad
-            Case clsDispositivo.enuTipo.UsbDrv
+            Case clsDispositivo.enuTipo.USBDRV
                 intMuestrasUnidad = _intUSBDRVMuestrasUnidad
             Case clsDispositivo.enuTipo.Grabacion
                 intMuestrasUnidad = _intGrabacionMuestrasUnidad

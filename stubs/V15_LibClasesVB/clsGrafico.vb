@@ -11,13 +11,7 @@ Public Class clsGrafico
 
     Public Enum enuGrupoEjes
         X
-        Temporal = X
-        Inferior = X
-        gEjeX = X
         Y
-        Izquierdo = Y
-        gEjeY = Y
-        gVertical = Y
     End Enum
     Public Enum enuTipo
         Canal

@@ -39,7 +39,6 @@ Public Class clsImagenes
 
     Public Enum enuImagenes
         Logotipo
-        enuimgLogo = Logotipo
         Imagen1
         Imagen2
         Imagen3

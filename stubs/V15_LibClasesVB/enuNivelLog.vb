@@ -4,7 +4,6 @@
 ''' </summary>
 Public Enum enuNivelLog
     Sin
-    Produccion = Sin
     Bajo
     Medio
     Alto

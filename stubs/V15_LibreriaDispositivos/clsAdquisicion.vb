@@ -6,16 +6,14 @@
 Public Class clsAdquisicion
 
     ''' <summary>
-    ''' Adquisicion is the recording state, where a recording file is opened; Finaliza and
-    ''' gCerrandoAdquisicion are one state, in which incoming samples are ignored.
+    ''' Grabando is the recording state, where a recording file is opened; in Finaliza incoming
+    ''' samples are ignored.
     ''' </summary>
     Public Enum enuEstado
         Inactivo
         Visualizando
         Grabando
-        Adquisicion = Grabando
         Finaliza
-        gCerrandoAdquisicion = Finaliza
     End Enum
 
     ''' <summary>

@@ -8,15 +8,8 @@ Public MustInherit Class clsDispositivo
 
     Public Enum enuTipo
         Serie
-        gInstrumentacionSerie = Serie
-        CLASE_SERIE = Serie
         USBDRV
-        gInstrumentacionUSBDRV = USBDRV
-        CLASE_USB_DRV_PROPIETARIO = USBDRV
         Grabacion
-        Grabado = Grabacion
-        gInstrumentacionGrabacion = Grabacion
-        CLASE_GRABACION = Grabacion
     End Enum
     Public Enum enuModo
         gInstrumentacionAdquisicion

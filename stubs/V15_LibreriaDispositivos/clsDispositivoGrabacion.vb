@@ -11,7 +11,6 @@ Public Class clsDispositivoGrabacion
     Public Enum enuModoEjecucion
         Continuo
         Demanda
-        gManual = Demanda
     End Enum
 
     Private Const CONST_FICHERO As String = "Fichero Datos"
