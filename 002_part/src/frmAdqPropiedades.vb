@@ -97,10 +97,10 @@ Public Class frmAdqPropiedades
                         ' Steps through the entries until the five-digit code equals the device
                         ' rate. That rate must be one of the listed values; otherwise the index
                         ' runs past the last entry and the assignment throws.
-                        Dim introIncremento As Integer
+                        Dim intIndice As Integer
                         Do
-                            Me.cboMuestras.SelectedIndex = introIncremento
-                            introIncremento += 1
+                            Me.cboMuestras.SelectedIndex = intIndice
+                            intIndice += 1
                         Loop While CType(Me.cboMuestras.Text.Substring(1, 5), Integer) <> .proInstMuestrasMaximas
                     End With
 
@@ -123,10 +123,10 @@ Public Class frmAdqPropiedades
 
                     'Buscamos la posición, por defecto 1 M
                     With _clsDispositivoUSBDRV
-                        Dim introIncremento As Integer
+                        Dim intIndice As Integer
                         Do
-                            Me.cboMuestras.SelectedIndex = introIncremento
-                            introIncremento += 1
+                            Me.cboMuestras.SelectedIndex = intIndice
+                            intIndice += 1
                         Loop While CType(Me.cboMuestras.Text.Substring(1, 5), Integer) <> .proInstMuestrasMaximas
                     End With
 

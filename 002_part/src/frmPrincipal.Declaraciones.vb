@@ -162,7 +162,7 @@ Partial Public Class frmPrincipal
     Private _sngVisualizaDesplazamientoFuerza As Single
     'Grabaciones
     Private _intGrabacionMuestrasUnidad As Integer                'ultima muestra grabada en el archivo de salida
-    Private _sngGrabacionManualMarcoIncio As Single         'instante de inicio de adquisicion de la grabación al grabar el buffer completo
+    Private _sngGrabacionManualMarcoInicio As Single         'instante de inicio de adquisicion de la grabación al grabar el buffer completo
     Private _sngGrabacionManualMarcoFinal As Single         'instante en que se completa el proceso de grabacion para el sistema de tiempos absolutos
     Private _sngGrabacionManualMarcoTamano As Single        'intervalo de grabacion (tamano) de la grabacion generada
 

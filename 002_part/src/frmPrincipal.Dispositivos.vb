@@ -146,7 +146,7 @@ Partial Public Class frmPrincipal
     End Sub
     Private Sub evtUSBDRVInstProximoDato(sender As Object, e As EventArgs, clsError As clsError, udtBuffer As clsAdquisicion.udtDatoBuffer)
 
-        Dim valor As Single
+        Dim sngTiempo As Single
         Dim intI As Short
         Dim sngValores(2) As Single
 
@@ -176,11 +176,11 @@ Partial Public Class frmPrincipal
 
         ' Converts the buffer time into the generator's time units. The same value drives both
         ' display and outputs.
-        valor = (CSng(udtBuffer.intTiempo) / _clsAdquisicion.proDispositivoUSBDRV.intInstRetardoEscala)
-        sngValores(1) = cntCanalFrecuencia.value(valor)
+        sngTiempo = (CSng(udtBuffer.intTiempo) / _clsAdquisicion.proDispositivoUSBDRV.intInstRetardoEscala)
+        sngValores(1) = cntCanalFrecuencia.value(sngTiempo)
 
         If cntCanalAmplitud.proGeneradorActivo Then
-            sngValores(2) = cntCanalAmplitud.value(valor)
+            sngValores(2) = cntCanalAmplitud.value(sngTiempo)
         Else
             ' With the generator off, the fixed 0–255 control value is shown on a 0–22 scale. For
             ' example, 255 shows as 22 and 128 as about 11.04.
@@ -194,11 +194,11 @@ Partial Public Class frmPrincipal
 
         ' These bytes go out with the next exchange, so the outputs follow the generator value at
         ' this sample's time. CByte throws OverflowException outside 0–255.
-        _clsAdquisicion.proDispositivoUSBDRV.proEmisionDatos(0) = CByte(cntCanalFrecuencia.value(valor))
+        _clsAdquisicion.proDispositivoUSBDRV.proEmisionDatos(0) = CByte(cntCanalFrecuencia.value(sngTiempo))
         If cntCanalAmplitud.proGeneradorActivo Then
             ' 11.590909 is 255/22, the inverse of the 22/255 display scale, so 22 goes out as 255.
             ' For example, 11 gives 127.5, which CInt rounds to 128.
-            _clsAdquisicion.proDispositivoUSBDRV.proEmisionDatos(1) = CInt(cntCanalAmplitud.value(valor) * 11.590909#)
+            _clsAdquisicion.proDispositivoUSBDRV.proEmisionDatos(1) = CInt(cntCanalAmplitud.value(sngTiempo) * 11.590909#)
         Else
             _clsAdquisicion.proDispositivoUSBDRV.proEmisionDatos(1) = CByte(cntCanalAmplitud.value)
         End If
@@ -368,8 +368,8 @@ Partial Public Class frmPrincipal
 
         ' A step forward moves the frame by one time division, and the time axis moves by one unit
         ' to match.
-        _sngGrabacionManualMarcoIncio = _sngGrabacionManualMarcoIncio + CntTemporalPropiedades1.proTiempoDivisionValor
-        _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoIncio + _sngGrabacionManualMarcoTamano
+        _sngGrabacionManualMarcoInicio = _sngGrabacionManualMarcoInicio + CntTemporalPropiedades1.proTiempoDivisionValor
+        _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoInicio + _sngGrabacionManualMarcoTamano
 
         ' The fast buffer holds 1.25 times the visible samples. For example, 1000 visible gives
         ' 1250.
@@ -386,8 +386,8 @@ Partial Public Class frmPrincipal
         Dim clsError As New clsError
 
         ' Steps proManualPasoX divisions at once, and the axis moves by the same number of units.
-        _sngGrabacionManualMarcoIncio = _sngGrabacionManualMarcoIncio + CntTemporalPropiedades1.proTiempoDivisionValor * _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
-        _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoIncio + _sngGrabacionManualMarcoTamano
+        _sngGrabacionManualMarcoInicio = _sngGrabacionManualMarcoInicio + CntTemporalPropiedades1.proTiempoDivisionValor * _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
+        _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoInicio + _sngGrabacionManualMarcoTamano
 
         _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CDbl(_intVisualizaMuestrasVisibles) * 1.25
         _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) + _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
@@ -403,12 +403,12 @@ Partial Public Class frmPrincipal
 
         ' A step back is refused when less than one division remains, so a step back never takes
         ' the frame start below zero.
-        If _sngGrabacionManualMarcoIncio < CntTemporalPropiedades1.proTiempoDivisionValor Then
+        If _sngGrabacionManualMarcoInicio < CntTemporalPropiedades1.proTiempoDivisionValor Then
             Exit Sub
         End If
 
-        _sngGrabacionManualMarcoIncio = _sngGrabacionManualMarcoIncio - CntTemporalPropiedades1.proTiempoDivisionValor
-        _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoIncio + _sngGrabacionManualMarcoTamano
+        _sngGrabacionManualMarcoInicio = _sngGrabacionManualMarcoInicio - CntTemporalPropiedades1.proTiempoDivisionValor
+        _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoInicio + _sngGrabacionManualMarcoTamano
 
         _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CDbl(_intVisualizaMuestrasVisibles) * 1.25
 

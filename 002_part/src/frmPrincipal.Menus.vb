@@ -13,10 +13,10 @@ Partial Public Class frmPrincipal
         ' The frame moves back only when a whole step fits before its start, so the start never
         ' drops below zero. Example: division 0.5 and step 2 move it by 1.0, and a start of 0.8
         ' leaves it where it is.
-        If _sngGrabacionManualMarcoIncio >= CntTemporalPropiedades1.proTiempoDivisionValor * _clsAdquisicion.proDispositivoGrabacion.proManualPasoX Then
-            _sngGrabacionManualMarcoIncio -= CntTemporalPropiedades1.proTiempoDivisionValor * _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
+        If _sngGrabacionManualMarcoInicio >= CntTemporalPropiedades1.proTiempoDivisionValor * _clsAdquisicion.proDispositivoGrabacion.proManualPasoX Then
+            _sngGrabacionManualMarcoInicio -= CntTemporalPropiedades1.proTiempoDivisionValor * _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
             ' End is recomputed from the start so the frame keeps its size after the step.
-            _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoIncio + _sngGrabacionManualMarcoTamano
+            _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoInicio + _sngGrabacionManualMarcoTamano
 
             'Pinta grafico
             _clsGrafico.proBufferDimamicoRapidoTotalMuestras = _intVisualizaMuestrasVisibles * 1.2500000000000002
@@ -52,7 +52,7 @@ Partial Public Class frmPrincipal
         cmdtbValores.Enabled = False
 
         ' Places the recording at the first sample of the frame start before reading.
-        _clsAdquisicion.proDispositivoGrabacion.enuInstFijaMuestraInicial(_sngGrabacionManualMarcoIncio, clsError)
+        _clsAdquisicion.proDispositivoGrabacion.enuInstFijaMuestraInicial(_sngGrabacionManualMarcoInicio, clsError)
         ' Counting starts again because every frame is treated as the start of sampling.
         _intGrabacionMuestrasUnidad = 0 'Siempre se visualizara como inicio de muestreo
         ' The not-shown counter starts from zero for each frame.
@@ -136,7 +136,7 @@ Partial Public Class frmPrincipal
                 ' Frame size covers every division on the X axis. Example: division 0.5 and 10
                 ' units give 5.
                 _sngGrabacionManualMarcoTamano = CntTemporalPropiedades1.proTiempoDivisionValor * _clsGrafico.proEjeUnidadesNumero(clsGrafico.enuGrupoEjes.X, 0)
-                _sngGrabacionManualMarcoIncio = 0
+                _sngGrabacionManualMarcoInicio = 0
                 _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoTamano
 
                 'Pone en marcha el dispositivo
@@ -151,7 +151,7 @@ Partial Public Class frmPrincipal
                 If _sngGrabacionManualMarcoTamano = 0 Then _sngGrabacionManualMarcoTamano = 5
                 ' Bounds are set again because the size may have just been replaced by the
                 ' fallback.
-                _sngGrabacionManualMarcoIncio = 0
+                _sngGrabacionManualMarcoInicio = 0
                 _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoTamano
                 _intGrabacionMuestrasUnidad = 0
                 tsslAdquisicionMuestrasReales.Text = _intGrabacionMuestrasUnidad.ToString & " M/" & _clsAdquisicion.proEscalaTemporalAcronimoActual
@@ -205,7 +205,7 @@ Partial Public Class frmPrincipal
     End Sub
 
     '-----------------------------------------------------------------------------------------------------------------------------------------
-    Private Sub frmMDIPrincipal_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmPrincipal_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Closing is cancelled whenever the exit routine returns False, so the form stays open.
         e.Cancel = Not blnSalirAplicacion()
     End Sub
@@ -638,9 +638,9 @@ Partial Public Class frmPrincipal
     'Visualización zoom manual
     '-----------------------------------------------------------------------------------------------------------------------------------------
     Private Sub mnuViZoomManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuViZoomManual.Click
-        Dim clsError As New clsError, _frmZoomManual As New frmZoomManual
+        Dim clsError As New clsError, frmZoom As New frmZoomManual
 
-        With _frmZoomManual
+        With frmZoom
             ' The dialog opens with each axis's current visibility and range.
             .proFuerzaActivo = _clsGrafico.proEjeVisible(clsGrafico.enuGrupoEjes.Y, 0)
             .proFuerzaMinimo = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.Y, 0)
