@@ -12,8 +12,8 @@ Public Class frmAcercaDe
   Private Sub subInvocacionDespuesConstructor()
     Text = "Acerca de Ratas..."
 
-    Plataforma001.Text = "Ratas"
-    Plataforma002.Text = "Estímulo del Músculo de una Rata"
+    Plataforma001.Text = CONST_PLATAFORMA001
+    Plataforma002.Text = CONST_PLATAFORMA002
     Plataforma003.Text = "Versión " & modDeclaracionesPlataforma.strVersion
 
     PlataForma004.Text = CONST_PLATAFORMA004

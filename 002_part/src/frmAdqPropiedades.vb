@@ -211,7 +211,7 @@ Public Class frmAdqPropiedades
                 Case clsDispositivo.enuTipo.Serie
                     ' Writes the selected rate back into the serial device. The largest listed
                     ' value, 1000, fits in a Short.
-                    _clsDispositivoSerie.proInstMuestrasMaximas = CShort(CInt(Me.cboMuestras.Text.Substring(1, 5)))
+                    _clsDispositivoSerie.proInstMuestrasMaximas = CShort(Me.cboMuestras.Text.Substring(1, 5))
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoSerie.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1 Then
                         .txtMuestrasMaximas.Text = (_clsDispositivoSerie.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If
@@ -220,7 +220,7 @@ Public Class frmAdqPropiedades
                     '********************************************************************
 
                 Case clsDispositivo.enuTipo.USBDRV
-                    _clsDispositivoUSBDRV.proInstMuestrasMaximas = CShort(CInt(Me.cboMuestras.Text.Substring(1, 5)))
+                    _clsDispositivoUSBDRV.proInstMuestrasMaximas = CShort(Me.cboMuestras.Text.Substring(1, 5))
                     If CInt(.txtMuestrasMaximas.Text) >= _clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1 Then
                         .txtMuestrasMaximas.Text = (_clsDispositivoUSBDRV.proInstMuestrasMaximas * _dblEscalaTemporal * _shtNumeroUnidades - 1).ToString
                     End If

@@ -106,16 +106,16 @@ Public Class frmInicio
         Dim mclsError As New clsError
 
         ' Images must load before the logo below is read from them; failing here ends the program.
-        gclsImagenes = New clsImagenes(gstrDirectorioInicial & "\Iconos", mclsError)
+        gclsImagenes = New clsImagenes(gstrDirectorioInicial & CONST_DIRECTORIO_ICONOS, mclsError)
         If mclsError.proHayErrores Then
             Dim mfrmError As New frmError()
             Call mfrmError.enuMuestraError("Error al iniciar las imágenes", mclsError)
             End
         End If
 
-        Plataforma001.Text = "Ratas"
-        Plataforma002.Text = "Estímulo del Músculo de una Rata"
-        Plataforma003.Text = "Versión 4.0"
+        Plataforma001.Text = CONST_PLATAFORMA001
+        Plataforma002.Text = CONST_PLATAFORMA002
+        Plataforma003.Text = CONST_PLATAFORMA003
         ' These shared values are overwritten once the licence step runs, and the labels are set
         ' again then.
         PlataForma004.Text = CONST_PLATAFORMA004
@@ -139,7 +139,7 @@ Public Class frmInicio
             Dim shell As Object = CreateObject("WScript.Shell")
             ' The data folder sits on the current user's desktop, found through the late-bound
             ' WScript.Shell COM object; any failure here ends up in the Catch below.
-            gstrDirectorioDatos = shell.SpecialFolders("Desktop") & "\" & "Prácticas Datos\Ratas 4.0"
+            gstrDirectorioDatos = shell.SpecialFolders("Desktop") & "\" & CONST_DIRECTORIO_PRACTICAS
 
             'se crea el directorio si no existe
             If Not IO.Directory.Exists(gstrDirectorioDatos) Then

@@ -154,7 +154,7 @@ Partial Public Class frmPrincipal
             '*******************************************************************
             'Creamos el motor de la adquisición con todos sus componentes.
             '*******************************************************************
-            _clsAdquisicion = New clsAdquisicion(gstrDirectorioDatos, gstrDirectorioDatos & "\" & "GrabacionesBuffer", gstrDirectorioDatos & "\" & "Log", gstrDirectorioInicial & "\Plantillas", 3, 0, _enuNivelLog, clsError, gclsImagenes)
+            _clsAdquisicion = New clsAdquisicion(gstrDirectorioDatos, gstrDirectorioDatos & CONST_DIRECTORIO_BUFFER, gstrDirectorioDatos & CONST_LOG_DIRECTORIO, gstrDirectorioInicial & CONST_DIRECTORIO_PLANTILLAS, CONST_SENALES_ANALOGICAS_ACTIVAS, CONST_SENALES_DIGITALES_ACTIVAS, _enuNivelLog, clsError, gclsImagenes)
 
 
             '*******************************************************************
@@ -520,13 +520,13 @@ Partial Public Class frmPrincipal
 
         'Creamos el buffer de dibujo temporal en el canal de tiempo.
         ' Factor 1.25, para que siempre se consigan datos para hacer zoom. De UltimoAntiguo a Maximo
-        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CInt(_intVisualizaMuestrasVisibles * 1.2500000000000002)
+        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CInt(_intVisualizaMuestrasVisibles * 1.25)
 
         'Situamos las unidades visibles al mismo limite.
         _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X) = 0
         ' The time axis is reset to run from 0 to the configured number of units before the buffer
         ' is initialised.
-        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X) = CSng(Me.CntTemporalPropiedades1.proTiempoNumeroUnidadesValor)
+        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X) = Me.CntTemporalPropiedades1.proTiempoNumeroUnidadesValor
 
 
         'Inicializamos la variable que indica cuandos punto han sido visualizados
@@ -613,12 +613,12 @@ Partial Public Class frmPrincipal
 
         'Creamos el buffer de dibujo temporal en el canal de tiempo.
         ' Factor 1.25, para que siempre se consigan datos para hacer zoom. De UltimoAntiguo a Maximo
-        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CInt(_intVisualizaMuestrasVisibles * 1.2500000000000002)
+        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CInt(_intVisualizaMuestrasVisibles * 1.25)
 
 
         'Situamos las unidades visibles al mismo limite.
         _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X) = 0
-        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X) = CSng(Me.CntTemporalPropiedades1.proTiempoNumeroUnidadesValor)
+        _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X) = Me.CntTemporalPropiedades1.proTiempoNumeroUnidadesValor
 
 
         'Inicializamos la variable que indica cuandos punto han sido visualizados

@@ -14,7 +14,7 @@ Partial Public Class frmPrincipal
         Dim strNombreFichero As String
         Dim frmError As frmError
 
-        strNombreFichero = gstrDirectorioDatos & "\" & "V4.0-Ratas" & ".ini"
+        strNombreFichero = gstrDirectorioDatos & "\" & CONST_VISUALIZA_ARCHIVO_CONFIGURACION_NOMBRE
         ' The settings file is written only when saving is enabled; otherwise nothing on disk
         ' changes.
         If proGuardaDatos Then
@@ -27,7 +27,7 @@ Partial Public Class frmPrincipal
         ' file closed before the channel controls add their own sections to it.
         FileOpen(intfich, strNombreFichero, OpenMode.Output)
         PrintLine(intfich, "[General]")
-        PrintLine(intfich, "versión=" & "V4.0")
+        PrintLine(intfich, "versión=" & CONST_VISUALIZA_ARCHIVO_CONFIGURACION_VERSION)
         PrintLine(intfich, "")
 
         PrintLine(intfich, "[Visualiza-General]")
@@ -105,7 +105,7 @@ Partial Public Class frmPrincipal
             ' name.
             If _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.Grabando Then
                 With _clsAdquisicion.proDispositivoUSBDRV
-                    .proInstGrabacionFichero = gstrDirectorioDatos & "\GrabacionesBuffer\" _
+                    .proInstGrabacionFichero = gstrDirectorioDatos & CONST_DIRECTORIO_BUFFER & "\" _
                         & Date.Now.Date.Year.ToString("0000") & "_" _
                         & Date.Now.Date.Month.ToString("00") & "_" _
                         & Date.Now.Date.Day.ToString("00") & "_" _
@@ -125,7 +125,7 @@ Partial Public Class frmPrincipal
             _clsAdquisicion.proDispositivoUSBDRV.proEmisionComando = clsDispositivoUSBDRV.enuComandos.EstableceSalidasDescontroladas
             ' Two bytes are sent, frequency then amplitude. Both controls must hold 0–255 or the
             ' conversion throws.
-            _clsAdquisicion.proDispositivoUSBDRV.proEmisionNumeroDatos = CType(2, Byte)
+            _clsAdquisicion.proDispositivoUSBDRV.proEmisionNumeroDatos = 2
 
             _clsAdquisicion.proDispositivoUSBDRV.proEmisionDatos(0) = CType(cntCanalFrecuencia.value, Byte)
             _clsAdquisicion.proDispositivoUSBDRV.proEmisionDatos(1) = CByte(cntCanalAmplitud.value)
@@ -236,7 +236,6 @@ Partial Public Class frmPrincipal
         ' The discard countdown restarts at the start of each time unit.
         _intVisualizaProximoDescarte = _intVisualizaDistanciaEntreDescartes
 
-        _intUSBDRVMuestrasUnidad = 0
         Application.DoEvents()
 
     End Sub
@@ -268,7 +267,7 @@ Partial Public Class frmPrincipal
         _clsAdquisicion.proDispositivoSerie.proInstEscalaTemporal = enuEscalaTemporal.Milisegundos
         If _clsAdquisicion.proEstado = clsAdquisicion.enuEstado.Grabando Then
             With _clsAdquisicion.proDispositivoSerie
-                .proInstGrabacionFichero = gstrDirectorioDatos & "\GrabacionesBuffer\" _
+                .proInstGrabacionFichero = gstrDirectorioDatos & CONST_DIRECTORIO_BUFFER & "\" _
                         & Date.Now.Date.Year.ToString("0000") & "_" _
                         & Date.Now.Date.Month.ToString("00") & "_" _
                         & Date.Now.Date.Day.ToString("00") & "_" _
@@ -291,8 +290,8 @@ Partial Public Class frmPrincipal
         _clsAdquisicion.proDispositivoSerie.proEmisionNumeroDatos = 4
         _clsAdquisicion.proDispositivoSerie.proEmisionDatos(0) = CByte(_clsAdquisicion.proDispositivoSerie.proInstCanalBase)
         _clsAdquisicion.proDispositivoSerie.proEmisionDatos(1) = CByte(_clsAdquisicion.proDispositivoSerie.proInstNumeroCanales)
-        _clsAdquisicion.proDispositivoSerie.proEmisionDatos(2) = CByte(0)
-        _clsAdquisicion.proDispositivoSerie.proEmisionDatos(3) = CByte(0)
+        _clsAdquisicion.proDispositivoSerie.proEmisionDatos(2) = 0
+        _clsAdquisicion.proDispositivoSerie.proEmisionDatos(3) = 0
 
         If _clsAdquisicion.proDispositivoSerie.proInstEscalaTemporal = enuEscalaTemporal.Milisegundos Then
             _clsAdquisicion.proDispositivoSerie.proEmisionDatos(2) = enuCOMPRESION.Tiempos
@@ -311,7 +310,7 @@ Partial Public Class frmPrincipal
                 Case 100
                     _clsAdquisicion.proDispositivoSerie.proEmisionDatos(3) = 4
                 Case Else
-                    _clsAdquisicion.proDispositivoSerie.proEmisionDatos(3) = CByte(0)
+                    _clsAdquisicion.proDispositivoSerie.proEmisionDatos(3) = 0
             End Select
         End If
 
@@ -373,7 +372,7 @@ Partial Public Class frmPrincipal
 
         ' The fast buffer holds 1.25 times the visible samples. For example, 1000 visible gives
         ' 1250.
-        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CDbl(_intVisualizaMuestrasVisibles) * 1.25
+        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = _intVisualizaMuestrasVisibles * 1.25
         _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) + 1
         _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) + 1
         _clsGrafico.subPintaActualiza(clsError)
@@ -389,7 +388,7 @@ Partial Public Class frmPrincipal
         _sngGrabacionManualMarcoInicio = _sngGrabacionManualMarcoInicio + CntTemporalPropiedades1.proTiempoDivisionValor * _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
         _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoInicio + _sngGrabacionManualMarcoTamano
 
-        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CDbl(_intVisualizaMuestrasVisibles) * 1.25
+        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = _intVisualizaMuestrasVisibles * 1.25
         _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) + _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
         _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) + _clsAdquisicion.proDispositivoGrabacion.proManualPasoX
         _clsGrafico.subPintaActualiza(clsError)
@@ -410,7 +409,7 @@ Partial Public Class frmPrincipal
         _sngGrabacionManualMarcoInicio = _sngGrabacionManualMarcoInicio - CntTemporalPropiedades1.proTiempoDivisionValor
         _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoInicio + _sngGrabacionManualMarcoTamano
 
-        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = CDbl(_intVisualizaMuestrasVisibles) * 1.25
+        _clsGrafico.proBufferDimamicoRapidoTotalMuestras = _intVisualizaMuestrasVisibles * 1.25
 
         _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) - 1
         _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) = _clsGrafico.proEjeUnidadesUnidadFinal(clsGrafico.enuGrupoEjes.X, 0) - 1

@@ -19,7 +19,7 @@ Partial Public Class frmPrincipal
             _sngGrabacionManualMarcoFinal = _sngGrabacionManualMarcoInicio + _sngGrabacionManualMarcoTamano
 
             'Pinta grafico
-            _clsGrafico.proBufferDimamicoRapidoTotalMuestras = _intVisualizaMuestrasVisibles * 1.2500000000000002
+            _clsGrafico.proBufferDimamicoRapidoTotalMuestras = _intVisualizaMuestrasVisibles * 1.25
             ' Both ends of the X axis shift by the same amount, so the span shown stays the same
             ' width.
             _clsGrafico.proEjeUnidadesUnidadInicial(clsGrafico.enuGrupoEjes.X, 0) -= _clsAdquisicion.proDispositivoGrabacion.proManualPasoX

@@ -66,9 +66,9 @@ Partial Public Class frmPrincipal
                 .proEjeGridEntreUnidadesColor(enuGrupoEjes.Y, 0) = Color.Red
                 .proEjeUnidadesNumeroDigitosPrecision(enuGrupoEjes.Y, 0) = 0
                 'Valores a ajustar de la escala
-                .proEjeUnidadesUnidadInicial(enuGrupoEjes.Y, 0) = 0
+                .proEjeUnidadesUnidadInicial(enuGrupoEjes.Y, 0) = CONST_VISUALIZA_FUERZA_MINIMA
                 ' Force scale runs from 0 to 5 V in 5 units, so each grid step is 1 V.
-                .proEjeUnidadesUnidadFinal(enuGrupoEjes.Y, 0) = 5
+                .proEjeUnidadesUnidadFinal(enuGrupoEjes.Y, 0) = CONST_VISUALIZA_FUERZA_MAXIMA
                 .proEjeUnidadesNumero(enuGrupoEjes.Y, 0) = 5
                 .proEjeEscalaTipo(enuGrupoEjes.Y, 0) = clsGraficoEje.enuEscalaTipo.ConFondoConEscalaColores
                 'Frecuencia
@@ -85,7 +85,7 @@ Partial Public Class frmPrincipal
                 .proEjeGridEntreUnidadesColor(enuGrupoEjes.Y, 1) = Color.Blue
                 .proEjeUnidadesNumeroDigitosPrecision(enuGrupoEjes.Y, 1) = 0
                 'Valores a ajustar de la escala
-                .proEjeUnidadesUnidadInicial(enuGrupoEjes.Y, 1) = 0
+                .proEjeUnidadesUnidadInicial(enuGrupoEjes.Y, 1) = CONST_VISUALIZA_FRECUENCIA_MINIMA
                 .proEjeUnidadesUnidadFinal(enuGrupoEjes.Y, 1) = CONST_VISUALIZA_FRECUENCIA_MAXIMA
                 ' Ten units from 0 to CONST_VISUALIZA_FRECUENCIA_MAXIMA.
                 .proEjeUnidadesNumero(enuGrupoEjes.Y, 1) = 10
@@ -104,7 +104,7 @@ Partial Public Class frmPrincipal
                 .proEjeGridEntreUnidadesColor(enuGrupoEjes.Y, 2) = Color.Green
                 .proEjeUnidadesNumeroDigitosPrecision(enuGrupoEjes.Y, 2) = 0
                 'Valores a ajustar de la escala
-                .proEjeUnidadesUnidadInicial(enuGrupoEjes.Y, 2) = 0
+                .proEjeUnidadesUnidadInicial(enuGrupoEjes.Y, 2) = CONST_VISUALIZA_AMPLITUD_MINIMA
                 .proEjeUnidadesUnidadFinal(enuGrupoEjes.Y, 2) = CONST_VISUALIZA_AMPLITUD_MAXIMA
                 .proEjeUnidadesNumero(enuGrupoEjes.Y, 2) = 10
                 ' This later value is the one in effect, so amplitude labels show two decimals.
@@ -199,7 +199,7 @@ Partial Public Class frmPrincipal
 
     Private Sub subVisualizaLeeArchivoConfiguracion()
         Dim strArchivoDatos As String
-        strArchivoDatos = gstrDirectorioDatos & "\V4.0-Ratas.ini"
+        strArchivoDatos = gstrDirectorioDatos & "\" & CONST_VISUALIZA_ARCHIVO_CONFIGURACION_NOMBRE
         Dim clsError As New clsError
         Dim frmError As New frmError
         If clsError.proHayErrores() Then
@@ -346,7 +346,7 @@ Partial Public Class frmPrincipal
                 colTexto = Color.Black
         End Select
         ' Interrupts on the channel controls stay off while their colours are assigned below, and
-        ' are turned back on at 351.
+        ' are turned back on after them.
         Me.cntCanalFuerza.proInterrupciones = False
         Me.cntCanalFrecuencia.proInterrupciones = False
         Me.cntCanalAmplitud.proInterrupciones = False

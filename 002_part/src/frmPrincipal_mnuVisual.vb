@@ -107,15 +107,15 @@ Partial Public Class frmPrincipal
         With _clsGrafico
             ' Restores fixed ranges per vertical axis: group 0 runs 0 to 5 with no decimals, group
             ' 1 runs 0 to 200 with no decimals, group 2 runs 0 to 22 with one decimal.
-            .proEjeUnidadesUnidadInicial(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 0, 0) = 0
-            .proEjeUnidadesUnidadFinal(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 0, 0) = 5
+            .proEjeUnidadesUnidadInicial(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 0, 0) = CONST_VISUALIZA_FUERZA_MINIMA
+            .proEjeUnidadesUnidadFinal(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 0, 0) = CONST_VISUALIZA_FUERZA_MAXIMA
             .proEjeUnidadesNumeroDigitosPrecision(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 0, 0) = 0
 
-            .proEjeUnidadesUnidadInicial(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 1, 0) = 0
+            .proEjeUnidadesUnidadInicial(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 1, 0) = CONST_VISUALIZA_FRECUENCIA_MINIMA
             .proEjeUnidadesUnidadFinal(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 1, 0) = CONST_VISUALIZA_FRECUENCIA_MAXIMA
             .proEjeUnidadesNumeroDigitosPrecision(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 1, 0) = 0
 
-            .proEjeUnidadesUnidadInicial(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 2, 0) = 0
+            .proEjeUnidadesUnidadInicial(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 2, 0) = CONST_VISUALIZA_AMPLITUD_MINIMA
             .proEjeUnidadesUnidadFinal(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 2, 0) = CONST_VISUALIZA_AMPLITUD_MAXIMA
             .proEjeUnidadesNumeroDigitosPrecision(V15_LibClasesVB.clsGrafico.enuGrupoEjes.Y, 2, 0) = 1
 
